@@ -1,0 +1,35 @@
+using System;
+using System.Diagnostics;
+using KeePass.Util;
+using KeePassLib;
+using System.Security.Cryptography;
+
+using System.Windows.Forms;
+using KeePassLib.Cryptography;
+using System.Security.Permissions;
+using System.Diagnostics.SymbolStore;
+using System.Runtime.Remoting;
+namespace KeePassLib
+{
+    class test
+    {
+        public void testentry()
+        {
+            PwEntryObj entry = null;
+            try
+            {
+                Form f = new Form();
+                // The new form is handed in as the reference window, and the entry passed along is
+                // still null from its declaration.
+                AutoType.PerformIntoPreviousWindow(f, entry, null);
+                
+            }
+            catch(Exception ex)
+            {
+                // Every exception is logged to debug output and swallowed, so callers of testentry
+                // never see a failure.
+                Debug.WriteLine(ex);
+            }
+        }
+    }
+}
