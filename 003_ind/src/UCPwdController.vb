@@ -46,18 +46,18 @@ Partial Public Class UCPwdController
                 Return False
             End If
             If txtPassDecrypt.Text.Trim() <> "" Then
-                ' AppPassword holds the stored check value here and is replaced by the typed
+                ' The stored check value is held in a local; AppPassword is replaced by the typed
                 ' password only after a successful check in normal mode.
-                ind.cte.AppVars.AppPassword = ind.settings.SettingsShortcut.SettingsLink.storedpwd.Trim()
+                Dim storedCheck As String = ind.settings.SettingsShortcut.SettingsLink.storedpwd.Trim()
                 ' With no stored check value there is nothing to verify against, so focus goes to
                 ' the confirm field for first-time setup.
-                If ind.cte.AppVars.AppPassword = "" Then
+                If storedCheck = "" Then
                     txtPwdConfirm.Focus()
                     Return False
                 End If
                 Dim strDecrypted As String
                 Dim oCrypto As New ind.crypt.Crypto(txtPassDecrypt.Text.Trim())
-                strDecrypted = oCrypto.DecryptData(ind.cte.AppVars.AppPassword)
+                strDecrypted = oCrypto.DecryptData(storedCheck)
                 ' The stored value is the fixed check phrase encrypted with the master password,
                 ' so decrypting it with the typed password and getting the phrase back proves the
                 ' password without the password itself being kept.

@@ -13,7 +13,7 @@ Public Class textboxEx
 
     End Sub
 
-    <ComponentModel.Browsable(True)> _
+    <System.ComponentModel.Browsable(True)> _
     Public ReadOnly Property TextBoxObject() As TextBox
         Get
             Return Me.TextBox1

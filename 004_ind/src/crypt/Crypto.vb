@@ -4,6 +4,8 @@ Public Class Crypto
         ActionEncrypt = 1
         ActionDecrypt = 2
         ActionChoose = 3
+        Encrypt = 1
+        Decrypt = 2
     End Enum
 
     Enum PasswordScore

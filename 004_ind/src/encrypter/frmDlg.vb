@@ -7,6 +7,15 @@ Public Class frmDlg
     Enum FocusButtonEnum As Byte
         cancelBtn = 0
         OkBtn
+        Cancel = 0
+        btnCancel = 0
+        noButton = 0
+        btn2 = 0
+        OK = 1
+        Yes = 1
+        YesButtonFocused = 1
+        btnOk = 1
+        btn1 = 1
     End Enum
 
     Private originalMessage As String

@@ -16,5 +16,16 @@ Namespace onecrypt
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property CryptListViewColumnWidth() As String
+            Get
+                Return CType(Me("CryptListViewColumnWidth"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("CryptListViewColumnWidth") = value
+            End Set
+        End Property
     End Class
 End Namespace

@@ -1,5 +1,5 @@
 Namespace win
-Public Class Msg
+Public Module Msg
     Public Enum MessageIconEnum As Int16
         Information
         Warning
@@ -9,46 +9,49 @@ Public Class Msg
         document_warning
         document_delete
         library_Delete
+        Question
+        [Error]
+        Delete
     End Enum
-    Public Shared captionForMessage As String = ind.cte.AppConst.AppName
+    Public captionForMessage As String = ind.cte.AppConst.AppName
 
-    Public Shared Sub shoMsg(message As String)
+    Public Sub shoMsg(message As String)
         MessageBox.Show(message)
     End Sub
-    Public Shared Sub mError(ex As Exception, Optional caption As String = "")
+    Public Sub mError(ex As Exception, Optional caption As String = "")
         If caption = "" Then
             caption = captionForMessage
         End If
         log.Logging.logExcep(ex)
         MessageBox.Show(ex.Message, caption, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
-    Public Shared Sub mError(message As String, Optional caption As String = "")
+    Public Sub mError(message As String, Optional caption As String = "")
         If caption = "" Then
             caption = captionForMessage
         End If
         log.Logging.logErr(message)
         MessageBox.Show(message, caption, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
-    Public Shared Sub mWarning(message As String, Optional caption As String = "")
+    Public Sub mWarning(message As String, Optional caption As String = "")
         If caption = "" Then
             caption = captionForMessage
         End If
         MessageBox.Show(message, caption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub
-    Public Shared Sub mExclamation(message As String, Optional caption As String = "")
+    Public Sub mExclamation(message As String, Optional caption As String = "")
         If caption = "" Then
             caption = captionForMessage
         End If
         MessageBox.Show(message, caption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
-    Public Shared Sub mInformation(message As String, Optional caption As String = "")
+    Public Sub mInformation(message As String, Optional caption As String = "")
         If caption = "" Then
             caption = captionForMessage
         End If
         MessageBox.Show(message, caption, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
-    Public Shared Function mQuestion(message As String, Optional caption As String = "") As DialogResult
+    Public Function mQuestion(message As String, Optional caption As String = "") As DialogResult
         If caption = "" Then
             caption = captionForMessage
         End If
@@ -56,7 +59,7 @@ Public Class Msg
         Return res
     End Function
 
-    Public Shared Function mQuestionDlg(message As String, Optional caption As String = "", _
+    Public Function mQuestionDlg(message As String, Optional caption As String = "", _
                                         Optional msgIcon As MessageIconEnum = MessageIconEnum.Information, Optional ByVal defaultButton As frmDlg.FocusButtonEnum = frmDlg.FocusButtonEnum.OkBtn) As frmDlg
         If caption = "" Then
             caption = captionForMessage
@@ -84,6 +87,12 @@ Public Class Msg
                 dlg.imgMessage.Image = My.Resources.document_delete
             Case MessageIconEnum.library_Delete
                 dlg.imgMessage.Image = My.Resources.Library_delete1
+            Case MessageIconEnum.Question
+                dlg.imgMessage.Image = My.Resources.message
+            Case MessageIconEnum.Error
+                dlg.imgMessage.Image = My.Resources.notification_error
+            Case MessageIconEnum.Delete
+                dlg.imgMessage.Image = My.Resources.document_delete
             Case Else
                 dlg.imgMessage.Image = My.Resources.info_blue
         End Select
@@ -91,5 +100,5 @@ Public Class Msg
         Return dlg
     End Function
 
-End Class
+End Module
 End Namespace

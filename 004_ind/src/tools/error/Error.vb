@@ -142,8 +142,9 @@ Public Class ErrorHelper
         Other = 4
 
         FileInUseException = 5
-
+        Fatal = 6
         OperationCancelledByUser = 7
+        Info = 8
 
     End Enum
 
