@@ -428,7 +428,7 @@ Public Class UILang
     End Property
     
     '''<summary>
-    '''  Sucht eine lokalisierte Zeichenfolge, die Die zu entschlüsselnde Datei &quot;{0}&quot; existiert schon auf die Festplat ähnelt.{pb_lf}{pb_lf}Wollen Sie die Datei mit einem neuen Namen {1} erstellen?.
+    '''  Sucht eine lokalisierte Zeichenfolge, die Es werden {0} Dateien entschlüsselt.{pb_lf}{pb_lf}Wollen Sie alle nach dem Entschlüsseln öffnen? ähnelt.
     '''</summary>
     Public Shared ReadOnly Property frmMain_tsbFileDecryptAndOpen_Click_msg() As String
         Get
