@@ -1095,6 +1095,17 @@ Public Class UCCryptExplorer
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function LibrarySave(Optional ByVal saveAsNewLibraryName As String = "") As Boolean
+        '' Guardar como: los ficheros de la vista pasan a una libreria nueva con ese nombre (la abierta no cambia)
+        If saveAsNewLibraryName <> "" Then
+            Dim taLibrary As New LibraryDataSetTableAdapters.T_LibraryTableAdapter
+            taLibrary.Insert(saveAsNewLibraryName, Me.lvTreeExp.Items.Count, Date.Now, Date.Now)
+            Dim newLibraryID As Integer = taLibrary.GetDataByName(saveAsNewLibraryName)(0).id
+            Dim dh As New LibraryDataHelper
+            For Each lvi As ListViewItemEx In Me.lvTreeExp.Items
+                dh.AddFileToLibrary(newLibraryID, lvi.coFile)
+            Next
+            Return True
+        End If
         '' Si todo va bien
         If checkChanges() = False Then Return True
         Dim startTime As Date

@@ -358,7 +358,15 @@ Partial Public Class frmMain
     Private Sub mniProjectSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniProjectSaveAs.Click
         Dim currentSaveFileDialog As New SaveFileDialog()
         Try
-
+            'Pedimos el nombre de la nueva libreria
+            currentSaveFileDialog.Title = UILang.frmMain_mniProjectSaveAs_Click_opentitle
+            currentSaveFileDialog.Filter = UILang.frmMain_mniProjectSaveAs_Click_openFilter
+            If currentSaveFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+            Dim newLibraryName As String = IO.Path.GetFileNameWithoutExtension(currentSaveFileDialog.FileName)
+            'Guardamos los ficheros de la libreria abierta con ese nombre y abrimos la nueva
+            ucCryptExp.LibrarySave(newLibraryName)
+            Dim taLibrary As New LibraryDataSetTableAdapters.T_LibraryTableAdapter
+            UcExplorer1.loadRecentLibrariesTab().UcLibraryRecents1.OpenLibrary(taLibrary.GetDataByName(newLibraryName)(0))
         Catch ex As Exception
             Msg.mError(ex, "")
         Finally
