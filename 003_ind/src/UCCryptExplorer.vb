@@ -1251,7 +1251,7 @@ Public Class UCCryptExplorer
     Public Sub LoadListOfFilesFile(ByVal projectFilePath2Load As String)
 
         Try
-            If Not IO.File.Exists(projectFilePath2Load) Then Throw New IO.FileNotFoundException(UILang.FileNotFoundException)
+            If Not IO.File.Exists(projectFilePath2Load) Then Throw New IO.FileNotFoundException(String.Format(UILang.FileNotFoundException, projectFilePath2Load))
 
             Dim startTime As Date = Date.Now
 
@@ -1321,7 +1321,7 @@ Public Class UCCryptExplorer
         Me.mniRemove.Text = UCCryptExplorerLang.ucCryptExp_mniRemove
         Me.mniRemove.ToolTipText = UCCryptExplorerLang.ucCryptExp_mniRemove_tt
 
-        Me.lblListViewItemCount.Text = String.Format(UCCryptExplorerLang.UcExplorer_LvItemAddedCountEvent, Me.lvTreeExp.Items.Count)
+        Me.lblListViewItemCount.Text = String.Format(UCCryptExplorerLang.UCExplorer_lblListViewItemCount, Me.lvTreeExp.Items.Count)
 
 
     End Sub

@@ -50,7 +50,7 @@ Namespace Global.Startup
             Windows.Forms.Application.EnableVisualStyles()
             Dim controller As New SingleInstanceController()
             Try
-                controller.Run(Environment.GetCommandLineArgs)
+                controller.Run(Environment.GetCommandLineArgs.Skip(1).ToArray())
             Catch ex As Exception
 
             End Try

@@ -1,7 +1,7 @@
 Namespace encrypter
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class UCLibraryRecentsTabPage
-    Inherits ind.pcsc.GalnolorTabPage
+    Inherits GalnolorTabPage
 
     'UserControl reemplaza a Dispose para limpiar la lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -22,7 +22,7 @@ Partial Class UCLibraryRecentsTabPage
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim AppEvents1 As ind.encrypter.AppEventsClass = New ind.encrypter.AppEventsClass()
-        Me.UcLibraryRecents1 = New ind.encrypter.UCLibraryRecents()
+        Me.UcLibraryRecents1 = New ind.UCLibraryRecents()
         Me.SuspendLayout()
         '
         'UcLibraryRecents1
@@ -43,7 +43,7 @@ Partial Class UCLibraryRecentsTabPage
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents UcLibraryRecents1 As ind.encrypter.UCLibraryRecents
+    Friend WithEvents UcLibraryRecents1 As ind.UCLibraryRecents
 
 End Class
 End Namespace

@@ -1,7 +1,7 @@
 Namespace encrypter
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class UCLibraryTabpage
-    Inherits ind.pcsc.GalnolorTabPage
+    Inherits GalnolorTabPage
 
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer

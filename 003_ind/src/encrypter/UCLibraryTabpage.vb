@@ -5,7 +5,7 @@ Public Class UCLibraryTabpage
     Inherits GalnolorTabPage
 
     Public Const topTitle As String = "  {0}(V{1}) {2}  "
-    Public WithEvents ucLib As ind.encrypter.UCCryptExplorer
+    Public WithEvents ucLib As UCCryptExplorer
 
     Public Sub New()
     End Sub

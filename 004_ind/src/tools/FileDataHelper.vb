@@ -7,6 +7,12 @@ Public Class FileDataHelper
             pinfo.WindowStyle = ProcessWindowStyle.Hidden
             pinfo.FileName = filepath
             pinfo.UseShellExecute = True
+            ' Mono's shell execute does not hand a document on to xdg-open: start it by name there
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                pinfo.FileName = "xdg-open"
+                pinfo.Arguments = """" & filepath & """"
+                pinfo.UseShellExecute = False
+            End If
             Process.Start(pinfo)
         Catch ex As Exception
             Throw ex
