@@ -1,7 +1,7 @@
 Namespace encrypter
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class UCLibraryRecentsTabPage
-    Inherits ind.pcsc.GalnolorTabPage
+    Inherits GalnolorTabPage
 
     'UserControl reemplaza a Dispose para limpiar la lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
