@@ -421,7 +421,7 @@ Partial Public Class frmMain
     Private Sub mniHelp_Click(sender As System.Object, e As System.EventArgs) Handles mniHelp.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            System.Diagnostics.Process.Start("http://www.help-site.example/help.aspx")
+            ind.tools.FileDataHelper.openFile("http://www.help-site.example/help.aspx")
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Msg.mError(ex, "")
