@@ -45,6 +45,36 @@ Partial Public Class GalnolorTabButton1
 
 #End Region
 
+	''' <summary>
+	''' Same start as GalnolorButton: colours, close images (16x16) and the renderer must be set
+	''' before the first paint.
+	''' </summary>
+	Public Sub New()
+
+		InitializeComponent()
+
+		Me.SuspendLayout()
+		Me.SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+		Me.BackColor = Color.Transparent
+		RenderColors = New IndBaseColors
+		m_RenderMode = ToolStripRenderMode.ManagerRenderMode
+		_btnClose_image_hover = My.Resources.Resources.removeItem32
+		_btnClose_image_Deactivated = My.Resources.Resources.removeItem_gray_32
+		m_CloseButtonSize = New Size(16, 16)
+		m_CloseButtonVisible = True
+		' Colores de GalnolorTabControl: IndianRed la pestaña seleccionada, Gainsboro las demás
+		defaultBackHighColor = Color.WhiteSmoke
+		defaultBackLowColor = Color.Gainsboro
+		defaultBorderColor = Color.LightGray
+		SelectedBackHighColor = Color.WhiteSmoke
+		SelectedBackLowColor = Color.IndianRed
+		SelectedBorderColor = Color.IndianRed
+		m_ForeColorSelected = Color.Black
+		m_ForeColorDisabled = Color.DimGray
+		ResetColor()
+		Me.Cursor = Cursors.Hand
+		Me.ResumeLayout()
+	End Sub
 
 	Private _btnClose_image_hover As Bitmap
 	Private _btnClose_image_Deactivated As Bitmap
@@ -257,7 +287,7 @@ Partial Public Class GalnolorTabButton1
 
 #Region "Events"
     <DebuggerStepThrough()> _
-    Private Sub ControlButton_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ControlButton_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
         m_Hover = False
         MouseOverCloseButton = False
         invalidateCloseButton()
@@ -265,7 +295,7 @@ Partial Public Class GalnolorTabButton1
     End Sub
 
     <DebuggerStepThrough()> _
-    Private Sub MdiTab_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MdiTab_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter
   
             m_Hover = True
             Invalidate()
@@ -274,7 +304,7 @@ Partial Public Class GalnolorTabButton1
 
 
     <DebuggerStepThrough()> _
-    Private Sub MdiTab_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MdiTab_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave
         m_Hover = False
         MouseOverCloseButton = False
 
@@ -296,7 +326,7 @@ Partial Public Class GalnolorTabButton1
     End Sub
 
     <DebuggerStepThrough()> _
-    Private Sub ControlButton_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ControlButton_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         ' Static, so it keeps its value between moves for this instance. The icon is repainted
         ' only when the pointer crosses its edge, not on every move.
         Static MouseOverCloseStatus As Boolean
@@ -332,7 +362,7 @@ Partial Public Class GalnolorTabButton1
     Public Event ButtonCloseClickEvent()
 
     Private mouseClickTwice As Boolean
-    Private Sub UCTabControl_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub UCTabControl_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDoubleClick
         ' Marks the double click so the following mouse-up is ignored.
         mouseClickTwice = True
     End Sub

@@ -76,18 +76,34 @@ Public Class UCEntryAdd
         cboGroup.SelectedValue = CInt(CByte(entryObj.GroupPwdVal))
         setUrlBoxLabel(entryObj.GroupPwdVal)
     End Sub
+    ''' <summary>
+    ''' configGroups selects the Website group, so an entry given before Load is shown again
+    ''' afterwards; its group label wins over the one the language texts set.
+    ''' </summary>
+    Private Sub UCEntryAdd_Load(sender As Object, e As EventArgs)
+        Try
+            configGroups()
+            myAppEvents_LanguageChangedEvent()
+            SetEntryToControl()
+            ' El medidor sigue la caja de contraseña, oculta como indica chkShowPwd sin marcar
+            PasswordStrengthControl1.txtPwdAtachVar = txtEntryPwd
+            txtEntryPwd.TextBox1.PasswordChar = "*"c
+        Catch ex As Exception
+            mError(ex)
+        End Try
+    End Sub
     Private Sub configGroups()
         Dim li As New List(Of CboGroupClass)
         ' The IDs are the group enum values that are cast back when saving, so display order and
         ' ID do not have to match.
-        li.Add(New CboGroupClass(0, UCpwdListView.listViewGroup_Generic))
-        Dim websiteGroup As CboGroupClass = New CboGroupClass(1, UCpwdListView.listViewGroup_Website)
+        li.Add(New CboGroupClass(0, lang.UCpwdListView.listViewGroup_Generic))
+        Dim websiteGroup As CboGroupClass = New CboGroupClass(1, lang.UCpwdListView.listViewGroup_Website)
         li.Add(websiteGroup)
-        li.Add(New CboGroupClass(2, UCpwdListView.listViewGroup_email))
-        li.Add(New CboGroupClass(5, UCpwdListView.listViewGroup_Computer))
-        li.Add(New CboGroupClass(4, UCpwdListView.listViewGroup_Bank))
-        li.Add(New CboGroupClass(3, UCpwdListView.listViewGroup_CreditCard))
-        li.Add(New CboGroupClass(6, UCpwdListView.listViewGroup_Other))
+        li.Add(New CboGroupClass(2, lang.UCpwdListView.listViewGroup_email))
+        li.Add(New CboGroupClass(5, lang.UCpwdListView.listViewGroup_Computer))
+        li.Add(New CboGroupClass(4, lang.UCpwdListView.listViewGroup_Bank))
+        li.Add(New CboGroupClass(3, lang.UCpwdListView.listViewGroup_CreditCard))
+        li.Add(New CboGroupClass(6, lang.UCpwdListView.listViewGroup_Other))
         cboGroup.DataSource = li
         cboGroup.ValueMember = "id"
         cboGroup.DisplayMember = "name"

@@ -68,6 +68,17 @@ Public Class UCpwdListView
         lstViewEnt.Groups.Add(New ListViewGroup(pwdGroupsEnum.other.ToString, lang.UCpwdListView.listViewGroup_Other))
     End Sub
 
+    ''' <summary>
+    ''' The context menu shows the same pictures as the toolbar buttons of the same actions.
+    ''' </summary>
+    Private Sub ConfigureToolStripIcons()
+        Me.btnCopyUserNameMni.Image = Me.btnCopyUserName.Image
+        Me.btnCopypwdMni.Image = Me.btnCopypwd.Image
+        Me.btnCopyUrlMni.Image = Me.btnCopyURL.Image
+        Me.btnOpenURLMni.Image = Me.btnOpenURL.Image
+        Me.btnAutoTypeMni.Image = Me.btnAutoType.Image
+    End Sub
+
     Private Sub loadRepository()
 
         Try

@@ -1,0 +1,205 @@
+Imports ind
+Imports ind.cte
+Imports ind.pwd
+Imports ind.pwd.pwdManagerGlobal
+
+' Password manager: UCpwdListView with its entry dialog (UCEntryAdd) and the store OneCryptPwd.ocpt
+' in the current directory. Modal boxes (entry dialog, frmDlg, MessageBox: a Form under Mono) are
+' answered from a WinForms timer inside their own modal loop.
+Public Class PwdManagerTests
+    Implements IDisposable
+
+    Private Const Store As String = "OneCryptPwd.ocpt"
+    Private Const Pwd As String = "pwd-Test-1"
+    Private Shared ReadOnly answered As New HashSet(Of Form)
+    Private Shared dialogError As Exception
+
+    Public Sub New()
+        File.Delete(Store)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        File.Delete(Store)
+    End Sub
+
+    <Fact>
+    Public Sub AddEntry_GoesToItsGroupAndIsSaved()
+        RunUI(Sub()
+                  Dim lv = ShowList(Pwd)
+                  OnNextDialog(Sub(dlg) FillAndSave(dlg, "mail", "ana", Nothing, pwdGroupsEnum.Email))
+                  lv.btnAddEntry.PerformClick()
+                  Dim lvi = lv.lstViewEnt.Items("mail")
+                  Assert.Equal(pwdGroupsEnum.Email.ToString, lvi.Group.Name)
+                  Assert.Equal("ana", lvi.SubItems(1).Text)
+                  Assert.True(File.Exists(Store))
+                  lv.ParentForm.Dispose()
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AddEntry_EmptyNameIsRefused()
+        Dim boxShown As Boolean, dialogStayed As Boolean
+        RunUI(Sub()
+                  Dim lv = ShowList(Pwd)
+                  OnNextDialog(Sub(dlg)
+                                   OnNextDialog(Sub(box)
+                                                    boxShown = True
+                                                    box.Close()
+                                                End Sub)
+                                   FillAndSave(dlg, "", "ana", Nothing, pwdGroupsEnum.generic)
+                                   dialogStayed = dlg.Visible
+                                   dlg.Close()
+                               End Sub)
+                  lv.btnAddEntry.PerformClick()
+                  Assert.Equal(0, lv.lstViewEnt.Items.Count)
+                  lv.ParentForm.Dispose()
+              End Sub)
+        Assert.True(boxShown)
+        Assert.True(dialogStayed)
+        Assert.False(File.Exists(Store))
+    End Sub
+
+    <Fact>
+    Public Sub EditEntry_ChangesFieldsAndGroup()
+        RunUI(Sub()
+                  Dim lv = ShowList(Pwd)
+                  lv.addEntry(Entry("web", "u1", "p1", pwdGroupsEnum.Websites))
+                  lv.lstViewEnt.Items("web").Selected = True
+                  OnNextDialog(Sub(dlg) FillAndSave(dlg, "web", "u2", "p2", pwdGroupsEnum.bank))
+                  lv.btnEditEntryMni.PerformClick()
+                  Dim lvi = ListViewItemEx.getLviExtByLvi(lv.lstViewEnt.Items("web"))
+                  Assert.Equal("u2", lvi.UserName)
+                  Assert.Equal("p2", lvi.Password)
+                  Assert.Equal(pwdGroupsEnum.bank.ToString, lvi.Group.Name)
+                  lv.ParentForm.Dispose()
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteEntry_AfterYes()
+        RunUI(Sub()
+                  Dim lv = ShowList(Pwd)
+                  lv.addEntry(Entry("a", "u", "p", pwdGroupsEnum.other))
+                  lv.addEntry(Entry("b", "u", "p", pwdGroupsEnum.other))
+                  lv.lstViewEnt.Items("a").Selected = True
+                  OnNextDialog(Sub(dlg) DirectCast(dlg, ind.encrypter.frmDlg).OK_Button.PerformClick())
+                  lv.btnRemoveEntryMni.PerformClick()
+                  lv.ParentForm.Dispose()
+                  Dim reloaded = ShowList(Pwd)
+                  Assert.False(reloaded.lstViewEnt.Items.ContainsKey("a"))
+                  Assert.True(reloaded.lstViewEnt.Items.ContainsKey("b"))
+                  reloaded.ParentForm.Dispose()
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Store_IsEncryptedAndLoadsBackOnlyWithThePassword()
+        RunUI(Sub()
+                  Dim lv = ShowList(Pwd)
+                  lv.addEntry(Entry("bank1", "user-x", "pw-x", pwdGroupsEnum.bank))
+                  lv.ParentForm.Dispose()
+                  Dim xml = File.ReadAllText(Store)
+                  Assert.DoesNotContain("user-x", xml)
+                  Assert.Contains(New ind.crypt.Crypto(Pwd).enCryptData("user-x"), xml)
+
+                  Dim reloaded = ShowList(Pwd)
+                  Dim lvi = ListViewItemEx.getLviExtByLvi(reloaded.lstViewEnt.Items("bank1"))
+                  Assert.Equal("pw-x", lvi.Password)
+                  Assert.Equal(pwdGroupsEnum.bank.ToString, lvi.Group.Name)
+                  reloaded.ParentForm.Dispose()
+
+                  ' Rows that do not decrypt are skipped
+                  Dim wrong = ShowList("another-pwd")
+                  Assert.Equal(0, wrong.lstViewEnt.Items.Count)
+                  wrong.ParentForm.Dispose()
+              End Sub)
+    End Sub
+
+    ' Auto-type (KeePass stand-in): {USERNAME}{TAB}{PASSWORD}{ENTER} typed into the window opened
+    ' before the manager's.
+    <Fact>
+    Public Sub AutoType_TypesUserTabPasswordIntoPreviousWindow()
+        RunUI(Sub()
+                  Dim target As New Form, tUser As New TextBox, tPwd As New TextBox With {.Top = 30}
+                  target.Controls.AddRange({tUser, tPwd})
+                  target.Show()
+                  target.ActiveControl = tUser
+                  Dim lv = ShowList(Pwd)
+                  lv.addEntry(Entry("site", "ana", "p+1{x}", pwdGroupsEnum.Websites))
+                  lv.lstViewEnt.Items("site").Selected = True
+                  lv.btnAutoTypeMni.PerformClick()
+                  ' The keys are typed by the message loop (Mono ends it through its main form's queue)
+                  Dim ctx As New ApplicationContext(target), t As New Timer With {.Interval = 1000}
+                  AddHandler t.Tick, Sub() ctx.ExitThread()
+                  t.Start()
+                  Application.Run(ctx)
+                  t.Dispose()
+                  Assert.Equal("ana", tUser.Text)
+                  Assert.Equal("p+1{x}", tPwd.Text)
+                  lv.ParentForm.Dispose()
+                  target.Dispose()
+              End Sub)
+    End Sub
+
+#Region "Helpers"
+    Private Shared Function Entry(name As String, user As String, password As String, grp As pwdGroupsEnum) As PwdEntryObject
+        Return New PwdEntryObject With {.entry = name, .username = user, .password = password, .groupListView = grp,
+                                        .creationDate = Date.Now, .modificationDate = Date.Now}
+    End Function
+
+    Private Shared Function ShowList(password As String) As UCpwdListView
+        AppVars.AppPassword = password
+        Dim host As New Form
+        Dim lv As New UCpwdListView With {.Dock = DockStyle.Fill}
+        host.Controls.Add(lv)
+        host.Show()
+        Return lv
+    End Function
+
+    ' Fills the entry dialog and clicks Save; Nothing leaves a field as it is.
+    Private Shared Sub FillAndSave(dlg As Form, name As String, user As String, password As String, grp As pwdGroupsEnum)
+        Dim ea = dlg.Controls.OfType(Of UCEntryAdd)().First()
+        ea.txtEntryName.TextBoxText = name
+        ea.txtEntryUserName.TextBoxText = user
+        If password IsNot Nothing Then ea.txtEntryPwd.TextBoxText = password
+        ea.cboGroup.SelectedValue = CInt(grp)
+        ea.btnOk.PerformClick()
+    End Sub
+
+    ' Runs answer on the next modal form not answered before, from inside its modal loop.
+    Private Shared Sub OnNextDialog(answer As Action(Of Form))
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim dlg = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not answered.Contains(f))
+                               If dlg Is Nothing Then Return
+                               t.Dispose()
+                               answered.Add(dlg)
+                               Try
+                                   answer(dlg)
+                               Catch ex As Exception
+                                   dialogError = ex ' thrown on by RunUI; the box is closed so the test goes on
+                                   dlg.Close()
+                               End Try
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Sub RunUI(body As Action)
+        Dim err As Exception = Nothing
+        Dim th As New Threading.Thread(Sub()
+                                           Try
+                                               body()
+                                           Catch ex As Exception
+                                               err = ex
+                                           End Try
+                                       End Sub)
+        th.SetApartmentState(Threading.ApartmentState.STA)
+        th.Start()
+        th.Join()
+        If dialogError IsNot Nothing Then err = dialogError
+        dialogError = Nothing
+        If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+#End Region
+
+End Class
