@@ -2,7 +2,6 @@ Imports onecrypt
 
 ''' <summary>
 ''' The shell extension driven as Explorer drives it (through the SharpShell stand-in's host entry).
-''' A timer plays the user in the modal password dialog.
 ''' </summary>
 Public Class ShellExtensionTests
 
@@ -14,30 +13,29 @@ Public Class ShellExtensionTests
         Return d
     End Function
 
-    ' Item n: 0 Encrypt, 1 Decrypt, 2 DecryptAndOpen, 3 Open.
-    Private Shared Sub ClickItem(n As Integer, pwd As String, ParamArray paths As String())
+    ' Clicks item n (0 Encrypt, 1 Decrypt, 2 DecryptAndOpen, 3 Open) for the paths, typing pwd into
+    ' the password dialog; other boxes are closed and counted.
+    Private Shared Function ClickItem(n As Integer, pwd As String, ParamArray paths As String()) As Integer
         Dim menu As New OneCryptContextMenu With {.SelectedItemPaths = paths}
         Assert.True(menu.HostCanShowMenu())
         Dim root = CType(menu.HostCreateMenu().Items(0), ToolStripMenuItem)
-        Using t As New System.Windows.Forms.Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub(s, e)
-                                   Dim dlg = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = "frmCtxMenuDecrypt" AndAlso f.Visible)
-                                   If dlg Is Nothing Then Return
-                                   t.Stop()
-                                   dlg.Controls("txtPassDecrypt").Text = pwd
-                                   dlg.Controls("txtPwdConfirm").Text = pwd
-                                   CType(dlg.Controls("btnContinue"), Button).PerformClick()
-                               End Sub
-            t.Start()
+        Dim boxes = 0
+        Using answer As New ModalAnswer(Sub(f)
+                                            If f.Name <> "frmCtxMenuDecrypt" Then boxes += 1 : f.Close() : Return
+                                            f.Controls("txtPassDecrypt").Text = pwd
+                                            f.Controls("txtPwdConfirm").Text = pwd
+                                            CType(f.Controls("btnContinue"), Button).PerformClick()
+                                        End Sub)
             root.DropDownItems(n).PerformClick()
         End Using
-    End Sub
+        Return boxes
+    End Function
 
     <Fact>
     Public Sub Encrypt_WalksFoldersAndSkipsCryptFiles()
         Dim d = NewDir()
         File.WriteAllText(Path.Combine(d, "c.txt.crypt"), "gamma")
-        ClickItem(0, "pw1", d)
+        Assert.Equal(0, ClickItem(0, "pw1", d))
         Assert.False(File.Exists(Path.Combine(d, "a.txt")))
         Assert.True(File.Exists(Path.Combine(d, "a.txt.crypt")))
         Assert.True(File.Exists(Path.Combine(d, "sub", "b.txt.crypt")))
@@ -53,43 +51,56 @@ Public Class ShellExtensionTests
         ClickItem(1, "wrong", a & ".crypt")
         Assert.True(File.Exists(a & ".crypt"))
         Assert.False(File.Exists(a))
-        ClickItem(1, "pw1", a & ".crypt", Path.Combine(d, "sub"))
+        Assert.Equal(0, ClickItem(1, "pw1", a & ".crypt", Path.Combine(d, "sub")))
         Assert.Equal("alpha", File.ReadAllText(a))
         Assert.Equal("beta", File.ReadAllText(Path.Combine(d, "sub", "b.txt")))
         Assert.False(File.Exists(a & ".crypt"))
     End Sub
 
+    ' The file is opened through xdg-open: the stand-in on PATH (stubs/bin) records it in STUB_LOG.
     <Fact>
-    Public Sub DecryptAndOpen_DecryptsTheFile()
+    Public Sub DecryptAndOpen_DecryptsAndOpensTheFile()
         Dim d = NewDir()
+        Dim log = Path.Combine(d, "opened.log")
         ClickItem(0, "pw1", d)
-        ClickItem(2, "pw1", Path.Combine(d, "a.txt.crypt"))
+        Environment.SetEnvironmentVariable("STUB_LOG", log)
+        Assert.Equal(0, ClickItem(2, "pw1", Path.Combine(d, "a.txt.crypt")))
+        Environment.SetEnvironmentVariable("STUB_LOG", Nothing)
         Assert.Equal("alpha", File.ReadAllText(Path.Combine(d, "a.txt")))
+        For i = 1 To 50
+            If File.Exists(log) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Contains(Path.Combine(d, "a.txt"), File.ReadAllText(log))
     End Sub
 
+    ''' <summary>
+    ''' The list goes to My.Application.Info.DirectoryPath: the host's folder, which holds the DLL (under
+    ''' the test host, the DLL's shadow copy). Security.exe /open starts from there if it lies there,
+    ''' else the start fails with a message; a started run is ended here.
+    ''' </summary>
     <Fact>
-    Public Sub Open_WritesTheListFileAndStartsTheProgram()
+    Public Sub Open_WritesTheListFileForTheProgram()
         Dim d = NewDir()
-        Dim appDir = New Microsoft.VisualBasic.ApplicationServices.ApplicationBase().Info.DirectoryPath
+        Dim appDir = Path.GetDirectoryName(GetType(OneCryptContextMenu).Assembly.Location)
         Dim before = Directory.GetFiles(appDir, "OC_Ctx_*.ocLibctx")
-        ClickItem(3, Nothing, d)
+        Dim boxes = ClickItem(3, Nothing, d)
         Dim list = Directory.GetFiles(appDir, "OC_Ctx_*.ocLibctx").Except(before).Single()
         Dim lines = File.ReadAllLines(list)
-        ' The menu started Security.exe /open <list>; that run is ended here.
-        Dim stopped = False
-        For i = 1 To 50
+        File.Delete(list)
+        Dim started = False
+        For i = 1 To If(File.Exists(Path.Combine(appDir, "Security.exe")), 50, 0)
             For Each p In Diagnostics.Process.GetProcesses()
                 Try
-                    If File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(list) Then p.Kill() : stopped = True
+                    If File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(list) Then p.Kill() : started = True
                 Catch
                 End Try
             Next
-            If stopped Then Exit For
+            If started Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        File.Delete(list)
         Assert.Equal({Path.Combine(d, "a.txt"), Path.Combine(d, "sub", "b.txt")}, lines)
-        Assert.True(stopped)
+        Assert.Equal(If(started, 0, 1), boxes)
     End Sub
 
     <Fact>
