@@ -11,5 +11,6 @@ Public Class StartTests
         Assert.False(frm.UcExplorer1.Visible)
         Assert.False(frm.ToolStrip1.Visible)
         frm.Close()
+        frm.myAppEvents = Nothing
     End Sub
 End Class
