@@ -10,11 +10,14 @@ Public Class LibraryTests
 
     Private ReadOnly tempDir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
 
+    Private ReadOnly appDataBase As String = TableAdapterBase.DataBaseFile
+
     Public Sub New()
         TableAdapterBase.DataBaseFile = Path.Combine(tempDir, "Library.sdf")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        TableAdapterBase.DataBaseFile = appDataBase
         Directory.Delete(tempDir, True)
     End Sub
 
