@@ -16,7 +16,7 @@ Public Class FrmDDBBInspector
                 While reader.Read
                     Dim values(reader.FieldCount - 1) As Object
                     reader.GetValues(values)
-                    Me.RichTextBox2.AppendText(String.Join(" | ", values) & vbCr)
+                    Me.RichTextBox2.AppendText(String.Join(" | ", values) & vbLf)
                 End While
                 i = reader.RecordsAffected
                 reader.Close()
