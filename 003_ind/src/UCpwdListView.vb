@@ -549,7 +549,7 @@ Public Class UCpwdListView
     End Sub
 
     ''' <summary>
-    ''' The address is copied to the clipboard before Process.Start opens it with the shell's
+    ''' The address is copied to the clipboard before FileDataHelper.openFile opens it with the shell's
     ''' default handler. The Finally block resets the cursor on every path.
     ''' </summary>
     Private Sub btnOpenURL_Click(sender As Object, e As EventArgs) Handles btnOpenURL.Click, btnOpenURLMni.Click
@@ -563,7 +563,7 @@ Public Class UCpwdListView
             ' ****************
             ' Open Url
             ' ****************
-            Process.Start(lviHier.Url)
+            tools.FileDataHelper.openFile(lviHier.Url)
 
             ' *****************
             ' Reset cursor

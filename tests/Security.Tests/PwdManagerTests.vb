@@ -115,6 +115,29 @@ Public Class PwdManagerTests
               End Sub)
     End Sub
 
+    ' Open URL: the address goes to the clipboard and to the desktop opener (xdg-open stand-in on PATH).
+    <Fact>
+    Public Sub OpenUrl_CopiesItAndHandsItToTheDesktop()
+        Dim log = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".log")
+        Environment.SetEnvironmentVariable("STUB_LOG", log)
+        RunUI(Sub()
+                  Dim lv = ShowList(Pwd)
+                  Dim web = Entry("web", "u", "p", pwdGroupsEnum.Websites)
+                  web.url = "http://mail.example/"
+                  lv.addEntry(web)
+                  lv.lstViewEnt.Items("web").Selected = True
+                  lv.btnOpenURLMni.PerformClick()
+                  Assert.Equal("http://mail.example/", Clipboard.GetText())
+                  lv.ParentForm.Dispose()
+              End Sub)
+        Environment.SetEnvironmentVariable("STUB_LOG", Nothing)
+        Dim waited = 0
+        While Not File.Exists(log) AndAlso waited < 50
+            Threading.Thread.Sleep(100) : waited += 1
+        End While
+        Assert.Contains("http://mail.example/", File.ReadAllText(log))
+    End Sub
+
     ' Auto-type (KeePass stand-in): {USERNAME}{TAB}{PASSWORD}{ENTER} typed into the window opened
     ' before the manager's.
     <Fact>
