@@ -12,24 +12,13 @@ Public Class ExtrasTests
     End Function
 
     ''' <summary>
-    ''' Runs action and closes every modal box this thread opens meanwhile (Msg boxes); returns
-    ''' their captions.
+    ''' Runs action, closing every modal box it opens (Msg boxes); returns those boxes.
     ''' </summary>
-    Private Shared Function CloseBoxesDuring(action As Action) As List(Of String)
-        Dim closed As New List(Of String)
-        Using t As New System.Windows.Forms.Timer With {.Interval = 300}
-            AddHandler t.Tick, Sub()
-                                   For Each frm As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If frm.Modal AndAlso Not frm.InvokeRequired Then
-                                           closed.Add(frm.Text)
-                                           frm.Close()
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
+    Private Shared Function CloseBoxesDuring(action As Action) As List(Of Form)
+        Using answer As New ModalAnswer()
             action()
+            Return answer.Seen
         End Using
-        Return closed
     End Function
 
     <Fact>

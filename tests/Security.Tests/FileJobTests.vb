@@ -112,20 +112,10 @@ Public Class FileJobTests
     ''' Msg boxes are modal: close each one that opens while action runs and count them.
     ''' </summary>
     Private Shared Function CloseModalBoxes(action As Action) As Integer
-        Dim shown As Integer = 0
-        Using t As New System.Windows.Forms.Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal Then
-                                           shown += 1
-                                           f.Close()
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
+        Using answer As New ModalAnswer()
             action()
+            Return answer.Seen.Count
         End Using
-        Return shown
     End Function
 
     Private Shared Function FindListView(parent As Control) As ListView
