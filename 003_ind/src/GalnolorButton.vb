@@ -403,7 +403,7 @@ Partial Public Class GalnolorButton
         ' 166 to 197 and y 2 to 33, because Contains excludes the right and bottom edges.
         closeRectangle.Offset(Me.Width - closeRectangle.Width - 2, 2)
 
-        If closeRectangle.Contains(pointclicked) Then
+        If Me.CloseButtonVisible AndAlso closeRectangle.Contains(pointclicked) Then
             RaiseEvent ButtonCloseClickEvent(Me)
             Return actionClickedEnum.close
         Else
