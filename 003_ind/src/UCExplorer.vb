@@ -10,6 +10,8 @@ Public Class UCExplorer
             ' The tree link is set only at run time, not in the designer.
             If Not DesignMode Then
                 UcTreeExplorer1.expTree = ExpTree1
+                ' The tree's Load has selected the last folder already, before this link existed.
+                UcTreeExplorer1.loadFolderFiles(SettingsShortcut.SettingsLink.ExplorerLastFolder)
 
 
             End If
@@ -161,6 +163,7 @@ Public Class UCExplorer
         ' second panel; later selections keep the user's sizes.
         expandTreeSelectionWidth = True
         If SettingsShortcut.SettingsLink.ExplorerLastFolder <> "" Then
+            ExpTree1.ExpandANode(SettingsShortcut.SettingsLink.ExplorerLastFolder)
         End If
     End Sub
 

@@ -1,5 +1,6 @@
 // Stand-in for ExpTreeLib.ExpTree: a folder tree over the real file system, expanded lazily,
-// raising ExpTreeNodeSelected(pathName, CShItem) when a folder is selected.
+// raising ExpTreeNodeSelected(pathName, CShItem) when a folder is selected; a dragged folder
+// goes as a FileDrop of its path.
 using System;
 using System.IO;
 using System.Windows.Forms;
@@ -28,6 +29,7 @@ namespace ExpTreeLib
             tv.ImageList = SystemImageListManager.SmallImageList;
             tv.BeforeExpand += Tv_BeforeExpand;
             tv.AfterSelect += Tv_AfterSelect;
+            tv.ItemDrag += Tv_ItemDrag;
             tv.BeforeLabelEdit += Tv_BeforeLabelEdit;
             tv.AfterLabelEdit += Tv_AfterLabelEdit;
             Controls.Add(tv);
@@ -107,13 +109,49 @@ namespace ExpTreeLib
 
         private void Tv_BeforeExpand(object sender, TreeViewCancelEventArgs e)
         {
-            if (e.Node.Nodes.Count == 1 && e.Node.Nodes[0].Text == Placeholder)
+            FillNode(e.Node);
+        }
+
+        // Reads a node's subfolders the first time it is opened.
+        private void FillNode(TreeNode node)
+        {
+            if (node.Nodes.Count == 1 && node.Nodes[0].Text == Placeholder)
             {
                 tv.BeginUpdate();
-                e.Node.Nodes.Clear();
-                AddSubFolders(e.Node);
+                node.Nodes.Clear();
+                AddSubFolders(node);
                 tv.EndUpdate();
             }
+        }
+
+        /// <summary>
+        /// Expands the tree from its root down to the folder and selects it, which raises
+        /// ExpTreeNodeSelected; false when the tree holds no such folder.
+        /// </summary>
+        public bool ExpandANode(string path)
+        {
+            if (string.IsNullOrEmpty(path) || !Directory.Exists(path)) return false;
+            string target = Path.GetFullPath(path).TrimEnd(Path.DirectorySeparatorChar);
+            TreeNode node = tv.Nodes[0];
+            while (((string)node.Tag).TrimEnd(Path.DirectorySeparatorChar) != target)
+            {
+                FillNode(node);
+                node.Expand();
+                // The child on the way down is the one with the longest path that holds the folder
+                TreeNode next = null;
+                foreach (TreeNode child in node.Nodes)
+                {
+                    if (child.Tag == null) continue;
+                    string p = ((string)child.Tag).TrimEnd(Path.DirectorySeparatorChar);
+                    if ((p == target || target.StartsWith(p + Path.DirectorySeparatorChar))
+                        && (next == null || p.Length > ((string)next.Tag).TrimEnd(Path.DirectorySeparatorChar).Length))
+                        next = child;
+                }
+                if (next == null) return false;
+                node = next;
+            }
+            tv.SelectedNode = node;
+            return true;
         }
 
         private void Tv_AfterSelect(object sender, TreeViewEventArgs e)
@@ -124,6 +162,13 @@ namespace ExpTreeLib
                 string path = (string)e.Node.Tag;
                 handler(path, new CShItem(path));
             }
+        }
+
+        private void Tv_ItemDrag(object sender, ItemDragEventArgs e)
+        {
+            var node = e.Item as TreeNode;
+            if (node == null || node.Tag == null) return;
+            tv.DoDragDrop(new DataObject(DataFormats.FileDrop, new[] { (string)node.Tag }), DragDropEffects.Copy);
         }
 
         private void Tv_BeforeLabelEdit(object sender, NodeLabelEditEventArgs e)
