@@ -71,7 +71,6 @@ Partial Class frmCtxMenuDecrypt
         '
         Me.btnContinue.BackColor = System.Drawing.Color.DarkOrange
         Me.btnContinue.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnContinue.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnContinue.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnContinue.ForeColor = System.Drawing.Color.White
         Me.btnContinue.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft

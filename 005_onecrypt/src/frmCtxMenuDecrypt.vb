@@ -52,8 +52,7 @@ Public Class frmCtxMenuDecrypt
         If txtPassDecrypt.Text.Trim = "" Then
             Msg.mWarning(ind.lang.UCPwdControllerLang.ValidatePassword_empty_msg, "")
             txtPassDecrypt.Focus()
-            ' btnContinue carries DialogResult.OK and is the AcceptButton, so a click or Enter
-            ' would close the form unless the result is reset to None here.
+            ' The form stays open: only a valid entry sets OK and closes it below.
             Me.DialogResult = Windows.Forms.DialogResult.None
             Exit Sub
         End If
