@@ -11,17 +11,9 @@ Public Class FrmDDBBInspector
                 Dim command As New SqlServerCe.SqlCeCommand(Me.RichTextBox1.Text, da.Connection)
 
                 Dim i As Integer
-                Dim reader = command.ExecuteReader
-                ' Each row returned goes to the result box, its values separated by " | ".
-                While reader.Read
-                    Dim values(reader.FieldCount - 1) As Object
-                    reader.GetValues(values)
-                    Me.RichTextBox2.AppendText(String.Join(" | ", values) & vbLf)
-                End While
-                i = reader.RecordsAffected
-                reader.Close()
+                i = command.ExecuteNonQuery
                 da.Connection.Close()
-                ' Then the count of rows changed (none for a SELECT).
+                ' Shows the count returned by ExecuteNonQuery.
                 Me.RichTextBox2.AppendText("Result of query: " & i & vbCr)
             Catch ex As Exception
                 ' Query errors go to the result box, so the outer handler only sees failures

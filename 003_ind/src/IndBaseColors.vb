@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Colores de dibujo de los botones propios (GalnolorButton, GalnolorTabButton1): el color que da
 ''' el botón, o el del modo de dibujo cuando no tiene ninguno (Color.Empty).

@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Medidor de calidad de contraseña: sigue el texto de la caja asociada (txtPwdAtach, o la caja
 ''' interior de un textboxEx en txtPwdAtachVar) y pinta una barra con la puntuación 0-100 de

@@ -1,8 +1,6 @@
-Imports System.Drawing
 Imports System.Reflection
 Imports System.Runtime.CompilerServices
 Imports System.Text
-Imports System.Windows.Forms
 
 ''' <summary>
 ''' Builds an RTF document piece by piece for a RichTextBox (Rtf property). Text is written in the

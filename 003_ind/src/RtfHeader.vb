@@ -1,5 +1,3 @@
-Imports System.Diagnostics
-Imports System.Drawing
 Imports System.Text
 
 ''' <summary>

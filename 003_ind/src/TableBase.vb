@@ -1,6 +1,3 @@
-Imports System.Collections
-Imports System.Diagnostics
-
 ''' <summary>
 ''' Base of the RTF header tables (<see cref="FontTable" />, <see cref="ColorTable" />): each value
 ''' is kept once, and its index is the number the RTF body refers to (\fN, \cfN).

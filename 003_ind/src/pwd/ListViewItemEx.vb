@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 Imports ind.pwd.pwdManagerGlobal
 
 Namespace pwd

@@ -1,10 +1,9 @@
 // Stand-in for KeePass.Util.AutoType (KeePass): PerformIntoPreviousWindow expands an entry's
-// keystroke sequence ({USERNAME}, {PASSWORD}, {URL}, {NOTES}, {TITLE}, {SPACE}, {NUMPADn}; other
-// {KEY} codes such as {TAB} and {ENTER} in SendKeys syntax), steps away from the calling window
-// (minimizes it) and types the keys into the window that then has the focus: SendKeys on Windows,
-// X11Keyboard on X11. Without a window manager (Xvfb) nothing takes the focus, so the stand-in gives
-// it to the last opened other visible form of the program. A Mono window handles the keys once its
-// message loop runs again.
+// keystroke sequence ({USERNAME}, {PASSWORD}, {SPACE}; other {KEY} codes such as {TAB} and {ENTER}
+// in SendKeys syntax), steps away from the calling window (minimizes it) and types the keys with
+// X11Keyboard into the window that then has the focus. Without a window manager (Xvfb) nothing
+// takes the focus, so the stand-in gives it to the last opened other visible form of the program.
+// A Mono window handles the keys once its message loop runs again.
 using System;
 using System.Text;
 using System.Windows.Forms;
@@ -29,11 +28,6 @@ namespace KeePass.Util
             if (current != null) current.WindowState = FormWindowState.Minimized;
             Application.DoEvents();
 
-            if (Environment.OSVersion.Platform != PlatformID.Unix)
-            {
-                SendKeys.Send(keys);
-                return true;
-            }
             // Without a window manager no window takes the focus: the last opened other form gets it
             Form previous = null;
             foreach (Form f in Application.OpenForms)
@@ -81,16 +75,10 @@ namespace KeePass.Util
             {
                 case "USERNAME": return EscapeText(pe.Strings.ReadSafe("UserName"));
                 case "PASSWORD": return EscapeText(pe.Strings.ReadSafe("Password"));
-                case "URL": return EscapeText(pe.Strings.ReadSafe("URL"));
-                case "NOTES": return EscapeText(pe.Strings.ReadSafe("Notes"));
-                case "TITLE": return EscapeText(pe.Strings.ReadSafe("Title"));
                 case "SPACE": return new string(' ', times);
             }
-            string upper = name.ToUpperInvariant();
-            if (upper.Length == 7 && upper.StartsWith("NUMPAD") && char.IsDigit(upper[6]))
-                return new string(upper[6], times);
-            // Everything else is a SendKeys code ({TAB}, {ENTER}, {F1}, {+}, ...); SendKeys rejects
-            // the ones it does not know (e.g. {WIN}).
+            // Everything else is a SendKeys code ({TAB}, {ENTER}, {F1}, {+}, ...); X11Keyboard rejects
+            // the ones it does not know.
             return "{" + token + "}";
         }
 

@@ -1,17 +1,8 @@
-// Stand-in for KeePassLib.Cryptography (KeePass): the random source that ProtectedString uses for
-// its in-memory pad; System.Security.Cryptography does the work.
-using System.Security.Cryptography;
-
+// Stand-in for KeePassLib.Cryptography (KeePass): an empty class that only keeps the namespace,
+// which 001_KeePassLib/src/test.cs imports.
 namespace KeePassLib.Cryptography
 {
     public static class CryptoRandom
     {
-        public static byte[] GetRandomBytes(int count)
-        {
-            byte[] pb = new byte[count];
-            using (RandomNumberGenerator rng = RandomNumberGenerator.Create())
-                rng.GetBytes(pb);
-            return pb;
-        }
     }
 }
