@@ -11,31 +11,19 @@ Public Class ExtrasTests
         Return DirectCast(f.Controls.Find(name, True)(0), T)
     End Function
 
-    ''' <summary>
-    ''' Runs action, closing every modal box it opens (Msg boxes); returns those boxes.
-    ''' </summary>
-    Private Shared Function CloseBoxesDuring(action As Action) As List(Of Form)
-        Using answer As New ModalAnswer()
-            action()
-            Return answer.Seen
-        End Using
-    End Function
-
     <Fact>
     Public Sub EncryptText_RoundTripGivesTheTextBack()
         AppVars.AppPassword = "clave-de-prueba-extras"
-        Using f As New frmEncryptText
+        Using f As New frmEncryptText, answer As New ModalAnswer()
             f.Show()
-            Dim messages = CloseBoxesDuring(Sub()
-                                             Ctl(Of TextBox)(f, "txtText").Text = "texto secreto ñ"
-                                             Ctl(Of Button)(f, "btnCrypt").PerformClick()
-                                             Dim crypted = Ctl(Of TextBox)(f, "txtResult").Text
-                                             Assert.NotEqual("", crypted)
-                                             Assert.DoesNotContain("secreto", crypted)
-                                             Ctl(Of TextBox)(f, "txtText").Text = crypted
-                                             Ctl(Of Button)(f, "btnDecrypt").PerformClick()
-                                         End Sub)
-            Assert.Empty(messages)
+            Ctl(Of TextBox)(f, "txtText").Text = "texto secreto ñ"
+            Ctl(Of Button)(f, "btnCrypt").PerformClick()
+            Dim crypted = Ctl(Of TextBox)(f, "txtResult").Text
+            Assert.NotEqual("", crypted)
+            Assert.DoesNotContain("secreto", crypted)
+            Ctl(Of TextBox)(f, "txtText").Text = crypted
+            Ctl(Of Button)(f, "btnDecrypt").PerformClick()
+            Assert.Empty(answer.Seen)
             Assert.Equal("texto secreto ñ", Ctl(Of TextBox)(f, "txtResult").Text)
         End Using
     End Sub
@@ -43,26 +31,36 @@ Public Class ExtrasTests
     <Fact>
     Public Sub EncryptText_EmptyInputWarnsAndGivesNoResult()
         AppVars.AppPassword = "clave-de-prueba-extras"
-        Using f As New frmEncryptText
+        Using f As New frmEncryptText, answer As New ModalAnswer()
             f.Show()
             Ctl(Of TextBox)(f, "txtText").Text = "   "
-            Dim messages = CloseBoxesDuring(Sub() Ctl(Of Button)(f, "btnCrypt").PerformClick())
-            Assert.Single(messages)
+            Ctl(Of Button)(f, "btnCrypt").PerformClick()
+            Assert.Single(answer.Seen)
             Assert.Equal("", Ctl(Of TextBox)(f, "txtResult").Text)
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The options' start-with-the-system box writes the program (its product name, Security, and
+    ''' the running executable) in the user's Run key, and clearing it takes it out again.
+    ''' </summary>
     <Fact>
-    Public Sub WindowsStart_WritesAndRemovesTheRunValue()
+    Public Sub Options_StartWithTheSystemWritesAndRemovesTheRunValue()
         Const runKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
-        ind.win.AppWindowsHelper.AddApplicationToWindowsStart(True, "SecurityExtrasTest", "/opt/app/Security.exe")
-        Using k As RegistryKey = Registry.CurrentUser.OpenSubKey(runKey)
-            Assert.Equal("""/opt/app/Security.exe""", k.GetValue("SecurityExtrasTest"))
+        AppVars.chkStartWithWindows = False
+        Using f As New frmOptions
+            f.Show()
+            Dim chk = Ctl(Of CheckBox)(f, "chkStartWithWindows")
+            chk.Checked = True
+            Using k As RegistryKey = Registry.CurrentUser.OpenSubKey(runKey)
+                Assert.Equal("""" & Application.ExecutablePath & """", k.GetValue(AppConst.AppName))
+            End Using
+            chk.Checked = False
+            Using k As RegistryKey = Registry.CurrentUser.OpenSubKey(runKey)
+                Assert.Null(k.GetValue(AppConst.AppName))
+            End Using
         End Using
-        ind.win.AppWindowsHelper.AddApplicationToWindowsStart(False, "SecurityExtrasTest", "/opt/app/Security.exe")
-        Using k As RegistryKey = Registry.CurrentUser.OpenSubKey(runKey)
-            Assert.Null(k.GetValue("SecurityExtrasTest"))
-        End Using
+        Assert.False(AppVars.chkStartWithWindows)
     End Sub
 
     <Fact>
@@ -78,20 +76,25 @@ Public Class ExtrasTests
     End Sub
 
     ''' <summary>
-    ''' srm.exe is looked for in My.Application.Info.DirectoryPath, which under the test host is
-    ''' the VB runtime's folder: it is missing there.
+    ''' The options' explorer-menu box hands the shell extension to srm.exe (beside the program):
+    ''' clearing it uninstalls the extension, checking it installs it again (srm-registry.txt).
     ''' </summary>
     <Fact>
-    Public Sub Options_IntegrateWithoutSrmRestoresTheBox()
-        AppVars.chkIntegrateInWindowsMenu = False
-        Using f As New frmOptions
+    Public Sub Options_ExplorerMenuBoxUninstallsAndInstallsTheExtension()
+        Dim appDir As String = My.Application.Info.DirectoryPath
+        Dim registered = Function() File.Exists(Path.Combine(appDir, "srm-registry.txt")) AndAlso
+                             File.ReadAllText(Path.Combine(appDir, "srm-registry.txt")).Contains(Path.Combine(appDir, "OneCryptCtxExplorer.dll"))
+        AppVars.chkIntegrateInWindowsMenu = True
+        Using f As New frmOptions, answer As New ModalAnswer()
             f.Show()
             Dim chk = Ctl(Of CheckBox)(f, "chkIntegrateInWindowsMenu")
-            Dim messages = CloseBoxesDuring(Sub() chk.Checked = True)
-            Assert.Single(messages)
-            Assert.False(chk.Checked)
+            chk.Checked = False
+            Assert.True(WaitFor(Function() Not registered()))
+            chk.Checked = True
+            Assert.True(WaitFor(registered))
+            Assert.Empty(answer.Seen)
         End Using
-        Assert.False(AppVars.chkIntegrateInWindowsMenu)
+        Assert.True(AppVars.chkIntegrateInWindowsMenu)
     End Sub
 
 End Class

@@ -1,25 +1,19 @@
-Imports System.Data.SqlServerCe
+Imports ind
 Imports ind.crypt
+Imports ind.encrypter
 Imports ind.LibraryDataSetTableAdapters
 
 ''' <summary>
-''' Library database jobs, each on a new database file in a temporary folder of its own.
+''' Library jobs through the program's explorer and its recent libraries tab, each on a new
+''' database file in a temporary folder of its own.
 ''' </summary>
 Public Class LibraryTests
-    Implements IDisposable
+    Inherits ExplorerTestBase
 
-    Private ReadOnly tempDir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
-
-    Private ReadOnly appDataBase As String = TableAdapterBase.DataBaseFile
-
-    Public Sub New()
-        TableAdapterBase.DataBaseFile = Path.Combine(tempDir, "Library.sdf")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        TableAdapterBase.DataBaseFile = appDataBase
-        Directory.Delete(tempDir, True)
-    End Sub
+    Private Function Recents() As UCLibraryRecents
+        ShowExplorer()
+        Return explorer.loadRecentLibrariesTab().UcLibraryRecents1
+    End Function
 
     Private Function NewLibrary(name As String) As LibraryDataSet.T_LibraryRow
         Dim ta As New T_LibraryTableAdapter
@@ -29,43 +23,62 @@ Public Class LibraryTests
 
     ''' <summary>Adds a new file to the library in an explorer and saves it, as the Save menu does.</summary>
     Private Function SaveNewFile(library As LibraryDataSet.T_LibraryRow) As FileObject
-        Dim filePath As String = Path.Combine(tempDir, Guid.NewGuid().ToString("N") & ".txt")
-        File.WriteAllText(filePath, "data")
-        Dim saved As New FileObject(New FileInfo(filePath))
+        Dim saved As New FileObject(New FileInfo(NewFile(Guid.NewGuid().ToString("N") & ".txt")))
         Dim ucLib As New UCCryptExplorer With {.LibraryLoaded = New LibraryObj(library.Name, library.id)}
         ucLib.LibraryFilesAddedList.AddIfNotExist(saved)
         ucLib.LibrarySave("")
         Return saved
     End Function
 
+    ''' <summary>A left click at the right end of an entry, where its close button is drawn.</summary>
+    Private Shared Sub ClickCloseButton(entry As UCLibraryRecentElement)
+        Dim button As GalnolorButton = entry.GalnolorButton1
+        Dim onMouseUp = GetType(GalnolorButton).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        onMouseUp.Invoke(button, {New MouseEventArgs(MouseButtons.Left, 1, button.Width - 18, 18, 0)})
+    End Sub
+
     <Fact>
     Public Sub MissingDatabaseIsCreatedWithRecentFilesRow()
         Assert.Equal(1, New T_LibraryTableAdapter().GetDtLibraryRecentFiles().Rows.Count)
-        Assert.True(File.Exists(TableAdapterBase.DataBaseFile))
+        Assert.True(File.Exists(T_LibraryTableAdapter.DataBaseFile))
+    End Sub
+
+    ''' <summary>
+    ''' New library: the dialog closes on a new name; a taken name is answered with the
+    ''' duplicate-name message and the dialog stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub NewLibrary_IsCreatedAndATakenNameIsRefused()
+        Dim recentsTab = Recents()
+        Dim boxes As New List(Of String), results As New List(Of DialogResult)
+        Dim answered As New HashSet(Of Form)
+        Using answer As New ModalAnswer(Sub(f)
+                                            Dim newLib = f.Controls.OfType(Of UcNewLibrary)().FirstOrDefault()
+                                            If newLib Is Nothing Then boxes.Add(BoxText(f)) : f.Close() : Return
+                                            If Not answered.Add(f) Then Return
+                                            newLib.txtLibName.Text = "Docs"
+                                            newLib.btnContinue.PerformClick()
+                                            ' OK closes the dialog; None keeps it open for another name
+                                            results.Add(f.DialogResult)
+                                            If f.DialogResult = DialogResult.None Then f.Close()
+                                        End Sub)
+            recentsTab.createNewLibrary()
+            recentsTab.createNewLibrary()
+        End Using
+        Assert.Equal("OK None", String.Join(" ", results))
+        Assert.Equal({lang.UcNewLibraryLang.ExcepDuplicateName}, boxes)
+        Assert.Equal(1, New T_LibraryTableAdapter().GetDataByName("Docs").Rows.Count)
+        Assert.Contains(recentsTab.pnlFlowRecent1.Controls.OfType(Of UCLibraryRecentElement)(), Function(e) e.libraryObj.Name = "Docs")
     End Sub
 
     <Fact>
-    Public Sub CreateLibrary()
-        NewLibrary("Docs")
-        Dim libraries = New T_LibraryTableAdapter().GetTableOrderByLastAccess().Rows.Cast(Of LibraryDataSet.T_LibraryRow)()
-        Assert.Contains(libraries, Function(r) r.Name = "Docs")
-    End Sub
-
-    <Fact>
-    Public Sub DuplicateLibraryNameFailsWith25016()
-        NewLibrary("Docs")
-        Dim ex = Assert.Throws(Of SqlCeException)(Sub() NewLibrary("Docs"))
-        Assert.Equal(25016, ex.NativeError)
-    End Sub
-
-    <Fact>
-    Public Sub SavedFilesLoadBack()
+    Public Sub OpenLibrary_ShowsItsTabWithItsSavedFiles()
         Dim library = NewLibrary("Docs")
         Dim saved = SaveNewFile(library)
-        Dim files = New T_FilesTableAdapter().GetDTByLibraryID(library.id)
-        Assert.Equal(1, files.Rows.Count)
-        Assert.Equal(saved.id, files(0).id)
-        Assert.Equal(saved.FullPath, files(0).FileNamePathQualified)
+        Recents().OpenLibrary(library)
+        Dim tab = explorer.UcIndTabCtrl1.getUCTabByKey(library.id)
+        Assert.Equal("Docs", tab.Text)
+        Assert.Equal({saved.FullPath}, tab.ucLib.lvTreeExp.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
     End Sub
 
     <Fact>
@@ -79,13 +92,57 @@ Public Class LibraryTests
         Assert.Equal(saved.FullPath, New T_FilesTableAdapter().GetDTByLibraryID(copy.id)(0).FileNamePathQualified)
     End Sub
 
+    ''' <summary>
+    ''' The close button of a library's entry asks, and Yes deletes the library and its links.
+    ''' </summary>
     <Fact>
-    Public Sub DeleteLibraryRemovesLinks()
+    Public Sub DeleteButton_AsksThenDeletesTheLibraryAndItsLinks()
         Dim library = NewLibrary("Docs")
         SaveNewFile(library)
-        Call New T_LibraryTableAdapter().DeleteLibraryByID(library.id)
+        Dim recentsTab = Recents()
+        Dim entry = recentsTab.pnlFlowRecent1.Controls.OfType(Of UCLibraryRecentElement)().Single()
+        Using answer As New ModalAnswer(Sub(f)
+                                            If TypeOf f Is frmDlg Then DirectCast(f, frmDlg).OK_Button.PerformClick() Else f.Close()
+                                        End Sub)
+            ClickCloseButton(entry)
+            Assert.Single(answer.Seen)
+        End Using
         Assert.Equal(0, New T_LibraryTableAdapter().GetDataByName("Docs").Rows.Count)
+        Assert.Empty(recentsTab.pnlFlowRecent1.Controls)
         ' The file no library points at any more is the one left to clean.
         Assert.Equal(1, LibraryDataHelper.deleteUnusedFiles())
+    End Sub
+
+    ''' <summary>
+    ''' The pinned Recent files entry shows no close button: a click where it would be asks
+    ''' nothing and keeps the reserved row (the program needs it to start).
+    ''' </summary>
+    <Fact>
+    Public Sub PinnedRecentFiles_HasNoWorkingDeleteButton()
+        Dim recentsTab = Recents()
+        Dim pinned = recentsTab.Controls.OfType(Of UCLibraryRecentElement)().Single()
+        Using answer As New ModalAnswer()
+            ClickCloseButton(pinned)
+            Assert.Empty(answer.Seen)
+        End Using
+        Assert.Equal(1, New T_LibraryTableAdapter().GetDtLibraryRecentFiles().Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' The database tool runs the typed statement: the count of changed rows, or the error.
+    ''' </summary>
+    <Fact>
+    Public Sub Inspector_ShowsTheCountOfChangedRowsOrTheError()
+        NewLibrary("Docs")
+        Using inspector As New FrmDDBBInspector
+            inspector.Show()
+            inspector.RichTextBox1.Text = "UPDATE T_Library SET FileCount = 3"
+            inspector.Button1.PerformClick()
+            Assert.Equal("Result of query: 2", inspector.RichTextBox2.Text.Trim())
+            inspector.RichTextBox2.Clear()
+            inspector.RichTextBox1.Text = "UPDATE NoSuchTable SET x = 1"
+            inspector.Button1.PerformClick()
+            Assert.Contains("no such table", inspector.RichTextBox2.Text)
+        End Using
     End Sub
 End Class

@@ -5,14 +5,12 @@ Imports ind.pwd.pwdManagerGlobal
 
 ' Password manager: UCpwdListView with its entry dialog (UCEntryAdd) and the store OneCryptPwd.ocpt
 ' in the current directory. Modal boxes (entry dialog, frmDlg, MessageBox: a Form under Mono) are
-' answered from a WinForms timer inside their own modal loop.
+' answered by ModalAnswer inside their own modal loop.
 Public Class PwdManagerTests
     Implements IDisposable
 
     Private Const Store As String = "OneCryptPwd.ocpt"
     Private Const Pwd As String = "pwd-Test-1"
-    Private Shared ReadOnly answered As New HashSet(Of Form)
-    Private Shared dialogError As Exception
 
     Public Sub New()
         File.Delete(Store)
@@ -26,8 +24,9 @@ Public Class PwdManagerTests
     Public Sub AddEntry_GoesToItsGroupAndIsSaved()
         RunUI(Sub()
                   Dim lv = ShowList(Pwd)
-                  OnNextDialog(Sub(dlg) FillAndSave(dlg, "mail", "ana", Nothing, pwdGroupsEnum.Email))
-                  lv.btnAddEntry.PerformClick()
+                  Using answer As New ModalAnswer(Sub(dlg) FillAndSave(dlg, "mail", "ana", Nothing, pwdGroupsEnum.Email))
+                      lv.btnAddEntry.PerformClick()
+                  End Using
                   Dim lvi = lv.lstViewEnt.Items("mail")
                   Assert.Equal(pwdGroupsEnum.Email.ToString, lvi.Group.Name)
                   Assert.Equal("ana", lvi.SubItems(1).Text)
@@ -41,16 +40,19 @@ Public Class PwdManagerTests
         Dim boxShown As Boolean, dialogStayed As Boolean
         RunUI(Sub()
                   Dim lv = ShowList(Pwd)
-                  OnNextDialog(Sub(dlg)
-                                   OnNextDialog(Sub(box)
-                                                    boxShown = True
-                                                    box.Close()
-                                                End Sub)
-                                   FillAndSave(dlg, "", "ana", Nothing, pwdGroupsEnum.generic)
-                                   dialogStayed = dlg.Visible
-                                   dlg.Close()
-                               End Sub)
-                  lv.btnAddEntry.PerformClick()
+                  Dim answered As New HashSet(Of Form)
+                  Using answer As New ModalAnswer(Sub(f)
+                                                      If f.Controls.OfType(Of UCEntryAdd)().Any() Then
+                                                          If Not answered.Add(f) Then Return
+                                                          FillAndSave(f, "", "ana", Nothing, pwdGroupsEnum.generic)
+                                                          dialogStayed = f.DialogResult = DialogResult.None
+                                                      Else
+                                                          boxShown = True
+                                                      End If
+                                                      f.Close()
+                                                  End Sub)
+                      lv.btnAddEntry.PerformClick()
+                  End Using
                   Assert.Equal(0, lv.lstViewEnt.Items.Count)
                   lv.ParentForm.Dispose()
               End Sub)
@@ -65,8 +67,9 @@ Public Class PwdManagerTests
                   Dim lv = ShowList(Pwd)
                   lv.addEntry(Entry("web", "u1", "p1", pwdGroupsEnum.Websites))
                   lv.lstViewEnt.Items("web").Selected = True
-                  OnNextDialog(Sub(dlg) FillAndSave(dlg, "web", "u2", "p2", pwdGroupsEnum.bank))
-                  lv.btnEditEntryMni.PerformClick()
+                  Using answer As New ModalAnswer(Sub(dlg) FillAndSave(dlg, "web", "u2", "p2", pwdGroupsEnum.bank))
+                      lv.btnEditEntryMni.PerformClick()
+                  End Using
                   Dim lvi = ListViewItemEx.getLviExtByLvi(lv.lstViewEnt.Items("web"))
                   Assert.Equal("u2", lvi.UserName)
                   Assert.Equal("p2", lvi.Password)
@@ -82,8 +85,9 @@ Public Class PwdManagerTests
                   lv.addEntry(Entry("a", "u", "p", pwdGroupsEnum.other))
                   lv.addEntry(Entry("b", "u", "p", pwdGroupsEnum.other))
                   lv.lstViewEnt.Items("a").Selected = True
-                  OnNextDialog(Sub(dlg) DirectCast(dlg, ind.encrypter.frmDlg).OK_Button.PerformClick())
-                  lv.btnRemoveEntryMni.PerformClick()
+                  Using answer As New ModalAnswer(Sub(dlg) DirectCast(dlg, ind.encrypter.frmDlg).OK_Button.PerformClick())
+                      lv.btnRemoveEntryMni.PerformClick()
+                  End Using
                   lv.ParentForm.Dispose()
                   Dim reloaded = ShowList(Pwd)
                   Assert.False(reloaded.lstViewEnt.Items.ContainsKey("a"))
@@ -189,24 +193,6 @@ Public Class PwdManagerTests
         ea.btnOk.PerformClick()
     End Sub
 
-    ' Runs answer on the next modal form not answered before, from inside its modal loop.
-    Private Shared Sub OnNextDialog(answer As Action(Of Form))
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim dlg = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not answered.Contains(f))
-                               If dlg Is Nothing Then Return
-                               t.Dispose()
-                               answered.Add(dlg)
-                               Try
-                                   answer(dlg)
-                               Catch ex As Exception
-                                   dialogError = ex ' thrown on by RunUI; the box is closed so the test goes on
-                                   dlg.Close()
-                               End Try
-                           End Sub
-        t.Start()
-    End Sub
-
     Private Shared Sub RunUI(body As Action)
         Dim err As Exception = Nothing
         Dim th As New Threading.Thread(Sub()
@@ -219,8 +205,6 @@ Public Class PwdManagerTests
         th.SetApartmentState(Threading.ApartmentState.STA)
         th.Start()
         th.Join()
-        If dialogError IsNot Nothing Then err = dialogError
-        dialogError = Nothing
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 #End Region

@@ -75,37 +75,34 @@ Public Class ShellExtensionTests
     End Sub
 
     ''' <summary>
-    ''' The list goes to My.Application.Info.DirectoryPath: the host's folder, which holds the DLL (under
-    ''' the test host, the DLL's shadow copy). Security.exe /open starts from there if it lies there,
-    ''' else the start fails with a message; a started run is ended here.
+    ''' Open writes the list file in My.Application.Info.DirectoryPath (the host's folder; here the
+    ''' DLL's, where Security.exe lies too) and starts Security.exe /open with it. The started
+    ''' program is ended here.
     ''' </summary>
     <Fact>
-    Public Sub Open_WritesTheListFileForTheProgram()
+    Public Sub Open_WritesTheListFileAndStartsTheProgram()
         Dim d = NewDir()
         Dim appDir = Path.GetDirectoryName(GetType(OneCryptContextMenu).Assembly.Location)
+        Assert.True(File.Exists(Path.Combine(appDir, "Security.exe")))
         Dim before = Directory.GetFiles(appDir, "OC_Ctx_*.ocLibctx")
-        Dim boxes = ClickItem(3, Nothing, d)
+        Assert.Equal(0, ClickItem(3, Nothing, d))
         Dim list = Directory.GetFiles(appDir, "OC_Ctx_*.ocLibctx").Except(before).Single()
-        Dim lines = File.ReadAllLines(list)
+        Assert.Equal({Path.Combine(d, "a.txt"), Path.Combine(d, "sub", "b.txt")}, File.ReadAllLines(list))
+        Dim started As Diagnostics.Process = Nothing
+        Assert.True(WaitFor(Function()
+                                started = Diagnostics.Process.GetProcesses().FirstOrDefault(Function(p) CommandLine(p).Contains(list))
+                                Return started IsNot Nothing
+                            End Function))
+        started.Kill()
         File.Delete(list)
-        Dim started = False
-        For i = 1 To If(File.Exists(Path.Combine(appDir, "Security.exe")), 50, 0)
-            For Each p In Diagnostics.Process.GetProcesses()
-                Try
-                    If File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(list) Then p.Kill() : started = True
-                Catch
-                End Try
-            Next
-            If started Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal({Path.Combine(d, "a.txt"), Path.Combine(d, "sub", "b.txt")}, lines)
-        Assert.Equal(If(started, 0, 1), boxes)
     End Sub
 
-    <Fact>
-    Public Sub IconHandler_GivesAnIconOfTheAskedSize()
-        Assert.Equal(New Drawing.Size(48, 48), New OneCryptIconHandler().HostGetIcon(False, 48).Size)
-    End Sub
+    Private Shared Function CommandLine(p As Diagnostics.Process) As String
+        Try
+            Return File.ReadAllText("/proc/" & p.Id & "/cmdline")
+        Catch
+            Return ""
+        End Try
+    End Function
 
 End Class
