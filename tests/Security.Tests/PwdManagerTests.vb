@@ -22,40 +22,36 @@ Public Class PwdManagerTests
 
     <Fact>
     Public Sub AddEntry_GoesToItsGroupAndIsSaved()
-        RunUI(Sub()
-                  Dim lv = ShowList(Pwd)
-                  Using answer As New ModalAnswer(Sub(dlg) FillAndSave(dlg, "mail", "ana", Nothing, pwdGroupsEnum.Email))
-                      lv.btnAddEntry.PerformClick()
-                  End Using
-                  Dim lvi = lv.lstViewEnt.Items("mail")
-                  Assert.Equal(pwdGroupsEnum.Email.ToString, lvi.Group.Name)
-                  Assert.Equal("ana", lvi.SubItems(1).Text)
-                  Assert.True(File.Exists(Store))
-                  lv.ParentForm.Dispose()
-              End Sub)
+        Dim lv = ShowList(Pwd)
+        Using answer As New ModalAnswer(Sub(dlg) FillAndSave(dlg, "mail", "ana", Nothing, pwdGroupsEnum.Email))
+            lv.btnAddEntry.PerformClick()
+        End Using
+        Dim lvi = lv.lstViewEnt.Items("mail")
+        Assert.Equal(pwdGroupsEnum.Email.ToString, lvi.Group.Name)
+        Assert.Equal("ana", lvi.SubItems(1).Text)
+        Assert.True(File.Exists(Store))
+        lv.ParentForm.Dispose()
     End Sub
 
     <Fact>
     Public Sub AddEntry_EmptyNameIsRefused()
         Dim boxShown As Boolean, dialogStayed As Boolean
-        RunUI(Sub()
-                  Dim lv = ShowList(Pwd)
-                  Dim answered As New HashSet(Of Form)
-                  Using answer As New ModalAnswer(Sub(f)
-                                                      If f.Controls.OfType(Of UCEntryAdd)().Any() Then
-                                                          If Not answered.Add(f) Then Return
-                                                          FillAndSave(f, "", "ana", Nothing, pwdGroupsEnum.generic)
-                                                          dialogStayed = f.DialogResult = DialogResult.None
-                                                      Else
-                                                          boxShown = True
-                                                      End If
-                                                      f.Close()
-                                                  End Sub)
-                      lv.btnAddEntry.PerformClick()
-                  End Using
-                  Assert.Equal(0, lv.lstViewEnt.Items.Count)
-                  lv.ParentForm.Dispose()
-              End Sub)
+        Dim lv = ShowList(Pwd)
+        Dim answered As New HashSet(Of Form)
+        Using answer As New ModalAnswer(Sub(f)
+                                            If f.Controls.OfType(Of UCEntryAdd)().Any() Then
+                                                If Not answered.Add(f) Then Return
+                                                FillAndSave(f, "", "ana", Nothing, pwdGroupsEnum.generic)
+                                                dialogStayed = f.DialogResult = DialogResult.None
+                                            Else
+                                                boxShown = True
+                                            End If
+                                            f.Close()
+                                        End Sub)
+            lv.btnAddEntry.PerformClick()
+        End Using
+        Assert.Equal(0, lv.lstViewEnt.Items.Count)
+        lv.ParentForm.Dispose()
         Assert.True(boxShown)
         Assert.True(dialogStayed)
         Assert.False(File.Exists(Store))
@@ -63,60 +59,54 @@ Public Class PwdManagerTests
 
     <Fact>
     Public Sub EditEntry_ChangesFieldsAndGroup()
-        RunUI(Sub()
-                  Dim lv = ShowList(Pwd)
-                  lv.addEntry(Entry("web", "u1", "p1", pwdGroupsEnum.Websites))
-                  lv.lstViewEnt.Items("web").Selected = True
-                  Using answer As New ModalAnswer(Sub(dlg) FillAndSave(dlg, "web", "u2", "p2", pwdGroupsEnum.bank))
-                      lv.btnEditEntryMni.PerformClick()
-                  End Using
-                  Dim lvi = ListViewItemEx.getLviExtByLvi(lv.lstViewEnt.Items("web"))
-                  Assert.Equal("u2", lvi.UserName)
-                  Assert.Equal("p2", lvi.Password)
-                  Assert.Equal(pwdGroupsEnum.bank.ToString, lvi.Group.Name)
-                  lv.ParentForm.Dispose()
-              End Sub)
+        Dim lv = ShowList(Pwd)
+        lv.addEntry(Entry("web", "u1", "p1", pwdGroupsEnum.Websites))
+        lv.lstViewEnt.Items("web").Selected = True
+        Using answer As New ModalAnswer(Sub(dlg) FillAndSave(dlg, "web", "u2", "p2", pwdGroupsEnum.bank))
+            lv.btnEditEntryMni.PerformClick()
+        End Using
+        Dim lvi = ListViewItemEx.getLviExtByLvi(lv.lstViewEnt.Items("web"))
+        Assert.Equal("u2", lvi.UserName)
+        Assert.Equal("p2", lvi.Password)
+        Assert.Equal(pwdGroupsEnum.bank.ToString, lvi.Group.Name)
+        lv.ParentForm.Dispose()
     End Sub
 
     <Fact>
     Public Sub DeleteEntry_AfterYes()
-        RunUI(Sub()
-                  Dim lv = ShowList(Pwd)
-                  lv.addEntry(Entry("a", "u", "p", pwdGroupsEnum.other))
-                  lv.addEntry(Entry("b", "u", "p", pwdGroupsEnum.other))
-                  lv.lstViewEnt.Items("a").Selected = True
-                  Using answer As New ModalAnswer(Sub(dlg) DirectCast(dlg, ind.encrypter.frmDlg).OK_Button.PerformClick())
-                      lv.btnRemoveEntryMni.PerformClick()
-                  End Using
-                  lv.ParentForm.Dispose()
-                  Dim reloaded = ShowList(Pwd)
-                  Assert.False(reloaded.lstViewEnt.Items.ContainsKey("a"))
-                  Assert.True(reloaded.lstViewEnt.Items.ContainsKey("b"))
-                  reloaded.ParentForm.Dispose()
-              End Sub)
+        Dim lv = ShowList(Pwd)
+        lv.addEntry(Entry("a", "u", "p", pwdGroupsEnum.other))
+        lv.addEntry(Entry("b", "u", "p", pwdGroupsEnum.other))
+        lv.lstViewEnt.Items("a").Selected = True
+        Using answer As New ModalAnswer(Sub(dlg) DirectCast(dlg, ind.encrypter.frmDlg).OK_Button.PerformClick())
+            lv.btnRemoveEntryMni.PerformClick()
+        End Using
+        lv.ParentForm.Dispose()
+        Dim reloaded = ShowList(Pwd)
+        Assert.False(reloaded.lstViewEnt.Items.ContainsKey("a"))
+        Assert.True(reloaded.lstViewEnt.Items.ContainsKey("b"))
+        reloaded.ParentForm.Dispose()
     End Sub
 
     <Fact>
     Public Sub Store_IsEncryptedAndLoadsBackOnlyWithThePassword()
-        RunUI(Sub()
-                  Dim lv = ShowList(Pwd)
-                  lv.addEntry(Entry("bank1", "user-x", "pw-x", pwdGroupsEnum.bank))
-                  lv.ParentForm.Dispose()
-                  Dim xml = File.ReadAllText(Store)
-                  Assert.DoesNotContain("user-x", xml)
-                  Assert.Contains(New ind.crypt.Crypto(Pwd).enCryptData("user-x"), xml)
+        Dim lv = ShowList(Pwd)
+        lv.addEntry(Entry("bank1", "user-x", "pw-x", pwdGroupsEnum.bank))
+        lv.ParentForm.Dispose()
+        Dim xml = File.ReadAllText(Store)
+        Assert.DoesNotContain("user-x", xml)
+        Assert.Contains(New ind.crypt.Crypto(Pwd).enCryptData("user-x"), xml)
 
-                  Dim reloaded = ShowList(Pwd)
-                  Dim lvi = ListViewItemEx.getLviExtByLvi(reloaded.lstViewEnt.Items("bank1"))
-                  Assert.Equal("pw-x", lvi.Password)
-                  Assert.Equal(pwdGroupsEnum.bank.ToString, lvi.Group.Name)
-                  reloaded.ParentForm.Dispose()
+        Dim reloaded = ShowList(Pwd)
+        Dim lvi = ListViewItemEx.getLviExtByLvi(reloaded.lstViewEnt.Items("bank1"))
+        Assert.Equal("pw-x", lvi.Password)
+        Assert.Equal(pwdGroupsEnum.bank.ToString, lvi.Group.Name)
+        reloaded.ParentForm.Dispose()
 
-                  ' Rows that do not decrypt are skipped
-                  Dim wrong = ShowList("another-pwd")
-                  Assert.Equal(0, wrong.lstViewEnt.Items.Count)
-                  wrong.ParentForm.Dispose()
-              End Sub)
+        ' Rows that do not decrypt are skipped
+        Dim wrong = ShowList("another-pwd")
+        Assert.Equal(0, wrong.lstViewEnt.Items.Count)
+        wrong.ParentForm.Dispose()
     End Sub
 
     ' Open URL: the address goes to the clipboard and to the desktop opener (xdg-open stand-in on PATH).
@@ -124,16 +114,14 @@ Public Class PwdManagerTests
     Public Sub OpenUrl_CopiesItAndHandsItToTheDesktop()
         Dim log = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".log")
         Environment.SetEnvironmentVariable("STUB_LOG", log)
-        RunUI(Sub()
-                  Dim lv = ShowList(Pwd)
-                  Dim web = Entry("web", "u", "p", pwdGroupsEnum.Websites)
-                  web.url = "http://mail.example/"
-                  lv.addEntry(web)
-                  lv.lstViewEnt.Items("web").Selected = True
-                  lv.btnOpenURLMni.PerformClick()
-                  Assert.Equal("http://mail.example/", Clipboard.GetText())
-                  lv.ParentForm.Dispose()
-              End Sub)
+        Dim lv = ShowList(Pwd)
+        Dim web = Entry("web", "u", "p", pwdGroupsEnum.Websites)
+        web.url = "http://mail.example/"
+        lv.addEntry(web)
+        lv.lstViewEnt.Items("web").Selected = True
+        lv.btnOpenURLMni.PerformClick()
+        Assert.Equal("http://mail.example/", Clipboard.GetText())
+        lv.ParentForm.Dispose()
         Environment.SetEnvironmentVariable("STUB_LOG", Nothing)
         Dim waited = 0
         While Not File.Exists(log) AndAlso waited < 50
@@ -146,26 +134,24 @@ Public Class PwdManagerTests
     ' before the manager's.
     <Fact>
     Public Sub AutoType_TypesUserTabPasswordIntoPreviousWindow()
-        RunUI(Sub()
-                  Dim target As New Form, tUser As New TextBox, tPwd As New TextBox With {.Top = 30}
-                  target.Controls.AddRange({tUser, tPwd})
-                  target.Show()
-                  target.ActiveControl = tUser
-                  Dim lv = ShowList(Pwd)
-                  lv.addEntry(Entry("site", "ana", "p+1{x}", pwdGroupsEnum.Websites))
-                  lv.lstViewEnt.Items("site").Selected = True
-                  lv.btnAutoTypeMni.PerformClick()
-                  ' The keys are typed by the message loop (Mono ends it through its main form's queue)
-                  Dim ctx As New ApplicationContext(target), t As New Timer With {.Interval = 1000}
-                  AddHandler t.Tick, Sub() ctx.ExitThread()
-                  t.Start()
-                  Application.Run(ctx)
-                  t.Dispose()
-                  Assert.Equal("ana", tUser.Text)
-                  Assert.Equal("p+1{x}", tPwd.Text)
-                  lv.ParentForm.Dispose()
-                  target.Dispose()
-              End Sub)
+        Dim target As New Form, tUser As New TextBox, tPwd As New TextBox With {.Top = 30}
+        target.Controls.AddRange({tUser, tPwd})
+        target.Show()
+        target.ActiveControl = tUser
+        Dim lv = ShowList(Pwd)
+        lv.addEntry(Entry("site", "ana", "p+1{x}", pwdGroupsEnum.Websites))
+        lv.lstViewEnt.Items("site").Selected = True
+        lv.btnAutoTypeMni.PerformClick()
+        ' The keys are typed by the message loop (Mono ends it through its main form's queue)
+        Dim ctx As New ApplicationContext(target), t As New Timer With {.Interval = 1000}
+        AddHandler t.Tick, Sub() ctx.ExitThread()
+        t.Start()
+        Application.Run(ctx)
+        t.Dispose()
+        Assert.Equal("ana", tUser.Text)
+        Assert.Equal("p+1{x}", tPwd.Text)
+        lv.ParentForm.Dispose()
+        target.Dispose()
     End Sub
 
 #Region "Helpers"
@@ -191,21 +177,6 @@ Public Class PwdManagerTests
         If password IsNot Nothing Then ea.txtEntryPwd.TextBoxText = password
         ea.cboGroup.SelectedValue = CInt(grp)
         ea.btnOk.PerformClick()
-    End Sub
-
-    Private Shared Sub RunUI(body As Action)
-        Dim err As Exception = Nothing
-        Dim th As New Threading.Thread(Sub()
-                                           Try
-                                               body()
-                                           Catch ex As Exception
-                                               err = ex
-                                           End Try
-                                       End Sub)
-        th.SetApartmentState(Threading.ApartmentState.STA)
-        th.Start()
-        th.Join()
-        If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 #End Region
 
