@@ -104,7 +104,7 @@ Public MustInherit Class ExplorerTestBase
         Return p
     End Function
 
-    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+    Public Sub Dispose() Implements IDisposable.Dispose
         host.Dispose()
         ind.LibraryDataSetTableAdapters.TableAdapterBase.DataBaseFile = appDataBase
         Try
