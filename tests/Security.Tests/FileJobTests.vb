@@ -97,6 +97,17 @@ Public Class FileJobTests
         Assert.False(File.Exists(plain))
     End Sub
 
+    ''' <summary>Encrypting and decrypting a file onto itself keeps its name.</summary>
+    <Fact>
+    Public Sub InPlaceEncryptThenDecrypt_KeepsTheFile()
+        Dim plain As String = NewFile("inplace.bin", Data)
+        Call New Crypto(Pwd).EncryptOrDecryptFile(plain, plain, CryptoActionEnum.Encrypt)
+        Assert.NotEqual(Data, File.ReadAllBytes(plain))
+        Call New Crypto(Pwd).EncryptOrDecryptFile(plain, plain, CryptoActionEnum.Decrypt)
+        Assert.Equal(Data, File.ReadAllBytes(plain))
+        Assert.Equal({plain}, Directory.GetFiles(tempDir, "inplace*"))
+    End Sub
+
     ''' <summary>Compress: the archive named in the save dialog holds the selected files (7z.exe on PATH).</summary>
     <Fact>
     Public Sub Compress_PutsTheSelectedFilesInTheArchive()

@@ -293,6 +293,9 @@ Public Class Crypto
                 Catch ex2 As Exception
                     Throw ex2
                 End Try
+                If _renameOutputFileAfter Then
+                    My.Computer.FileSystem.RenameFile(strOutputFile, IO.Path.GetFileName(strInputFile))
+                End If
             End If
 
             If Direction = CryptoActionEnum.ActionDecrypt Then
@@ -322,7 +325,7 @@ Public Class Crypto
                 encrypter.AppEventsClass.raisePasswordIncorrectEvent()
                 Throw (New exceptions.FileNotDecryptedException(lang.CoreLang.Crypto_EncryptOrDecryptFile_FileNotEncryptedException & vbCr & strInputFile))
             Else
-                Dim toDelete1 As New System.IO.FileInfo(strInputFile)
+                Dim toDelete1 As New System.IO.FileInfo(strOutputFile)
                 toDelete1.Delete()
                 Throw (New Exception(lang.CoreLang.Crypto_EncryptOrDecryptFile_FileCanNotEncryptedException))
             End If
