@@ -126,6 +126,14 @@ Public Class PasswordTests
         Assert.True(AppVars.UserValidated)
     End Sub
 
+    ' Crypto.CheckStrength: one point to start, one for 5+ characters, one per class found.
+    <Fact>
+    Public Sub CryptoStrengthCountsCharacterClasses()
+        Dim c As New ind.crypt.Crypto("x")
+        Assert.Equal(ind.crypt.Crypto.PasswordScore.Medium, c.CheckStrength("abcdefgh"))
+        Assert.Equal(ind.crypt.Crypto.PasswordScore.VeryStrong, c.CheckStrength("Abcde1"))
+    End Sub
+
     <Fact>
     Public Sub SettingsAreKeptInTheSettingsFile()
         Dim s = SettingsShortcut.SettingsLink

@@ -363,22 +363,22 @@ Public Class Crypto
         If password.Length >= 10 Then
             score += 1
         End If
-        If System.Text.RegularExpressions.Regex.IsMatch(password, "/\d+/") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(password, "\d+") Then
             score += 1
         End If
-        If System.Text.RegularExpressions.Regex.IsMatch(password, "/[a-z]/") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(password, "[a-z]") Then
             score += 1
         End If
-        If System.Text.RegularExpressions.Regex.IsMatch(password, "/[0-9]/") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(password, "[0-9]") Then
             score += 1
         End If
-        If System.Text.RegularExpressions.Regex.IsMatch(password, "/[A-Z]/") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(password, "[A-Z]") Then
             score += 1
         End If
-        If System.Text.RegularExpressions.Regex.IsMatch(password, "/[.,!,@,#,$,%,^,&]/") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(password, "[.,!,@,#,$,%,^,&]") Then
             score += 1
         End If
-        If System.Text.RegularExpressions.Regex.IsMatch(password, "/[*,?,_,~,-,£,(,)]/") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(password, "[*,?,_,~,-,£,(,)]") Then
             score += 1
         End If
 
