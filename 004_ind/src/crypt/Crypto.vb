@@ -126,7 +126,10 @@ Public Class Crypto
         reader.Close()
         cs.Close()
         ms.Close()
-        Return outputString.Trim
+        ' Only the line break that enCryptData's WriteLine adds is taken off.
+        If outputString.EndsWith(vbCrLf) Then Return outputString.Remove(outputString.Length - 2)
+        If outputString.EndsWith(vbLf) Then Return outputString.Remove(outputString.Length - 1)
+        Return outputString
     End Function
 
     Public Function DecryptDataAsByte(cipherBytes As Byte()) As Byte()
