@@ -32,9 +32,7 @@ Public Class frmDlg
             originalMessage = value
             If (value.Length < 100) Then
             End If
-            ' SelectedText inserts at the caret, so setting again adds to the text instead of
-            ' replacing it.
-            lblMessage.SelectedText = value
+            lblMessage.Text = value
         End Set
     End Property
 

@@ -16,7 +16,7 @@ Public Class frmDlgSaveProject
     ''' Only the caption follows the language; the message and buttons keep their designer texts.
     ''' </summary>
     Private Sub myAppEvents_LanguageChangedEvent() Handles myAppEvents.LanguageChangedEvent
-        Me.Text = UILang.frmOptions_text
+        Me.Text = UILang.frmMain_mniProjectSave
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
