@@ -98,11 +98,11 @@ Public Class OneCryptContextMenu
     Public Sub OpenInUICommand(sender As Object, args As EventArgs)
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         Dim filesList As New System.Collections.ArrayList
-        OpenInUI(Me.SelectedItems, filesList)
-        If filesList.Count = 0 Then
-            Return
-        End If
         Try
+            OpenInUI(Me.SelectedItems, filesList)
+            If filesList.Count = 0 Then
+                Return
+            End If
             Dim selectedFilesToCryptContainer As String
             Try
                 ' The file name is stamped with the current local time. Slashes, colons and spaces
@@ -133,6 +133,8 @@ Public Class OneCryptContextMenu
             Catch ex As Exception
                 Msg.mError(ex, "")
             End Try
+        Catch ex As Exception
+            Msg.mError(ex, "")
         Finally
             System.Windows.Forms.Cursor.Current = Cursors.Default
         End Try
@@ -176,6 +178,7 @@ Public Class OneCryptContextMenu
             ' A new collector for each run, so a failing file is recorded and the walk goes on.
             errorList = New ErrorVisorHelper
             encryptFiles(SelectedItems)
+            If errorList.errorList.Count > 0 Then ind.frmErrorVisor.ShowVisor(errorList).ShowDialog()
             pwdForDecrytp = ""
         Catch ex As Exception
             Msg.mError(ex, "")
@@ -248,7 +251,9 @@ Public Class OneCryptContextMenu
         Else
             Return False
         End If
+        errorList = New ErrorVisorHelper
         decryptFiles(Me.SelectedItems, openAfterdecrypt)
+        If errorList.errorList.Count > 0 Then ind.frmErrorVisor.ShowVisor(errorList).ShowDialog()
         pwdForDecrytp = ""
         Return True
     End Function
@@ -289,7 +294,7 @@ Public Class OneCryptContextMenu
                         FileDataHelper.openFile(newPath)
                     End If
                 Catch ex As Exception
-
+                    errorList.add(ex)
                 End Try
             End If
         Next

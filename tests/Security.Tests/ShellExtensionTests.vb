@@ -57,6 +57,16 @@ Public Class ShellExtensionTests
         Assert.False(File.Exists(a & ".crypt"))
     End Sub
 
+    ' A file that fails (wrong password) is listed in the error viewer at the end, and a walk that
+    ' fails (a path gone since the selection) shows its error instead of throwing into the host.
+    <Fact>
+    Public Sub Failures_AreShownToTheUser()
+        Dim d = NewDir()
+        ClickItem(0, "pw1", d)
+        Assert.Equal(1, ClickItem(1, "wrong", Path.Combine(d, "a.txt.crypt")))
+        Assert.Equal(1, ClickItem(3, Nothing, Path.Combine(d, "gone")))
+    End Sub
+
     ' The file is opened through xdg-open: the stand-in on PATH (stubs/bin) records it in STUB_LOG.
     <Fact>
     Public Sub DecryptAndOpen_DecryptsAndOpensTheFile()
