@@ -18,17 +18,18 @@ namespace KeePassLib
             PwEntryObj entry = null;
             try
             {
-                Form f = new Form();
-                // The new form is handed in as the reference window, and the entry passed along is
-                // still null from its declaration.
-                AutoType.PerformIntoPreviousWindow(f, entry, null);
-                
+                using (Form f = new Form())
+                {
+                    // The new form is handed in as the reference window, and the entry passed along is
+                    // still null from its declaration.
+                    AutoType.PerformIntoPreviousWindow(f, entry, null);
+                }
             }
             catch(Exception ex)
             {
-                // Every exception is logged to debug output and swallowed, so callers of testentry
-                // never see a failure.
+                // Every exception is logged to debug output and passed on to the caller.
                 Debug.WriteLine(ex);
+                throw;
             }
         }
     }
