@@ -399,9 +399,10 @@ Partial Public Class GalnolorButton
         Dim closeRectangle As New Rectangle
         closeRectangle.Width = 32
         closeRectangle.Height = 32
-        ' Offsetting from (0,0) places the square at (Width - 34, 2). For Width 200 it covers x
-        ' 166 to 197 and y 2 to 33, because Contains excludes the right and bottom edges.
-        closeRectangle.Offset(Me.Width - closeRectangle.Width - 2, 2)
+        ' Offsetting from (0,0) places the square where CloseIconDraw draws the icon. For Width 200,
+        ' Height 48 it covers x 166 to 197 and y 8 to 39, because Contains excludes the right and
+        ' bottom edges.
+        closeRectangle.Offset(Me.Width - closeRectangle.Width - 2, CInt(Me.CloseIconGetPosition().Y))
 
         If Me.CloseButtonVisible AndAlso closeRectangle.Contains(pointclicked) Then
             RaiseEvent ButtonCloseClickEvent(Me)

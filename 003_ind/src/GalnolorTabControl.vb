@@ -24,7 +24,7 @@ Public Class GalnolorTabControl
     End Sub
 
 
-    Public Event tabBeforeAddEvent(ByVal sender As GalnolorTabControl, ByVal tabSelected As GalnolorTabPage, ByVal canAdd As Boolean)
+    Public Event tabBeforeAddEvent(ByVal sender As GalnolorTabControl, ByVal tabSelected As GalnolorTabPage, ByRef canAdd As Boolean)
     Public Event tabAddedEvent(ByVal sender As GalnolorTabControl, ByVal tabSelected As GalnolorTabPage)
 
     Public Event tabSelectedEvent(ByVal sender As GalnolorTabControl, ByVal tabSelected As GalnolorTabPage)

@@ -31,7 +31,7 @@ Public Class GalnolorTabPage
     End Property
 #End Region
 #Region "EVENTS AND HANDLERS"
-    Public Event tabPageCloseEvent(ByVal tab As GalnolorTabPage, ByVal cancel As Boolean)
+    Public Event tabPageCloseEvent(ByVal tab As GalnolorTabPage, ByRef cancel As Boolean)
     Public Event tabSelectedEvent(ByVal tab As GalnolorTabPage)
 
 #End Region

@@ -126,6 +126,51 @@ Public Class LibraryTests
             Assert.Empty(answer.Seen)
         End Using
         Assert.Equal(1, New T_LibraryTableAdapter().GetDtLibraryRecentFiles().Rows.Count)
+        ' The click is an ordinary one: it opens the recent files.
+        Assert.NotNull(explorer.UcIndTabCtrl1.getUCLibraryRecentFilesTab())
+    End Sub
+
+    ''' <summary>A left mouse-up at (x, y) on a button of the tabs or the recent libraries.</summary>
+    Private Shared Sub MouseUpAt(button As Control, x As Integer, y As Integer)
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(button, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    ''' <summary>
+    ''' A click on the lower part of an entry's drawn close icon (centred in the entry) asks to
+    ''' delete the library and opens nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub DeleteButton_AnswersOnTheLowerPartOfItsIcon()
+        Dim library = NewLibrary("Docs")
+        Dim entry = Recents().pnlFlowRecent1.Controls.OfType(Of UCLibraryRecentElement)().Single()
+        Using answer As New ModalAnswer()
+            MouseUpAt(entry.GalnolorButton1, entry.GalnolorButton1.Width - 18, entry.GalnolorButton1.Height \ 2 + 14)
+            Assert.Single(answer.Seen)
+        End Using
+        Assert.Null(explorer.UcIndTabCtrl1.getUCTabByKey(library.id))
+    End Sub
+
+    ''' <summary>
+    ''' Handlers of the tab control can refuse: clearing canAdd keeps a library's tab out, setting
+    ''' cancel on its close keeps it open.
+    ''' </summary>
+    <Fact>
+    Public Sub LibraryTab_HandlersCanRefuseAddingAndClosing()
+        Dim library = NewLibrary("Docs")
+        Dim recentsTab = Recents()
+        Dim tabs = explorer.UcIndTabCtrl1
+        Dim refuse As GalnolorTabControl.tabBeforeAddEventEventHandler = Sub(s, t, ByRef canAdd) canAdd = False
+        AddHandler tabs.tabBeforeAddEvent, refuse
+        recentsTab.OpenLibrary(library)
+        RemoveHandler tabs.tabBeforeAddEvent, refuse
+        Assert.Equal(1, tabs.tabCount)
+        recentsTab.OpenLibrary(library)
+        Dim tab = tabs.getUCTabByKey(library.id)
+        AddHandler tab.tabPageCloseEvent, Sub(t, ByRef cancel) cancel = True
+        MouseUpAt(tab.btnTab, tab.btnTab.Width - 10, tab.btnTab.Height \ 2)
+        Assert.Same(tab, tabs.getUCTabByKey(library.id))
+        Assert.False(tab.IsDisposed)
     End Sub
 
     ''' <summary>

@@ -43,7 +43,7 @@ Public Class UCLibraryTabpage
         Return Nothing
     End Function
 
-    Private Sub UCLibraryTabpage_tabPageCloseEvent(ByVal tab As GalnolorTabPage, ByVal cancel As Boolean) Handles MyBase.tabPageCloseEvent
+    Private Sub UCLibraryTabpage_tabPageCloseEvent(ByVal tab As GalnolorTabPage, ByRef cancel As Boolean) Handles MyBase.tabPageCloseEvent
         Try
 
             ' The recent-files pseudo-library is never saved. Any exception is ignored, so closing
