@@ -37,8 +37,7 @@ Partial Public Class GalnolorButton
         Me.SuspendLayout()
         Me.SetStyle(ControlStyles.SupportsTransparentBackColor, True)
         Me.BackColor = Color.Transparent
-        ' m_IconSize is set only here, so drawIcon uses this resource's size for any image,
-        ' including one assigned later through Icon.
+        ' m_IconSize follows the image: set here and again when Icon is assigned.
         m_icon = My.Resources.Resources.project_menu
         If Not (m_icon Is Nothing) Then
             m_IconSize = m_icon.Size
@@ -62,6 +61,7 @@ Partial Public Class GalnolorButton
         End Get
         Set(ByVal value As Bitmap)
             m_icon = value
+            If Not (m_icon Is Nothing) Then m_IconSize = m_icon.Size
             Me.Invalidate()
         End Set
     End Property
@@ -170,8 +170,11 @@ Partial Public Class GalnolorButton
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             ' Vertical gradient with the high color at the top edge and the low color at the
             ' bottom edge.
-            e.Graphics.FillRectangle(New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(0, Me.Height), RenderColors.ControlButtonBackHighColor(m_RenderMode, m_BackHighColor), RenderColors.ControlButtonBackLowColor(m_RenderMode, m_BackLowColor)), mRect)
-            e.Graphics.DrawRectangle(New Pen(RenderColors.ControlButtonBorderColor(m_RenderMode, m_BorderColor)), mRect)
+            Using backBrush As New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(0, Me.Height), RenderColors.ControlButtonBackHighColor(m_RenderMode, m_BackHighColor), RenderColors.ControlButtonBackLowColor(m_RenderMode, m_BackLowColor)),
+                  borderPen As New Pen(RenderColors.ControlButtonBorderColor(m_RenderMode, m_BorderColor))
+                e.Graphics.FillRectangle(backBrush, mRect)
+                e.Graphics.DrawRectangle(borderPen, mRect)
+            End Using
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.Default
         Else
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
@@ -294,7 +297,7 @@ Partial Public Class GalnolorButton
         ' Title band starts 2 pixels right of the icon (x = 34 for a 32-pixel icon) and spans
         ' titleMaxHeight pixels from the top.
         Dim rectf As RectangleF = New RectangleF(CInt(IIf(Me.m_icon Is Nothing, 0, m_IconSize.Width)) + 2 _
-                                                 , 0, Me.Width - CInt(IIf(Me.m_icon Is Nothing, 0, m_IconSize.Height)) - 5, titleMaxHeight)
+                                                 , 0, Me.Width - CInt(IIf(Me.m_icon Is Nothing, 0, m_IconSize.Width)) - 5, titleMaxHeight)
 
 
         format = New StringFormat
@@ -320,7 +323,7 @@ Partial Public Class GalnolorButton
         ' Subtitle band starts below the title and stops 4 pixels above the bottom edge. Height 60
         ' gives y = 26 and height 60 - 26 - 4 = 30.
         Dim rectf As RectangleF = New RectangleF(CInt(IIf(Me.m_icon Is Nothing, 0, m_IconSize.Width)) + 2, titleMaxHeight _
-                                                 , Me.Width - CInt(IIf(Me.m_icon Is Nothing, 0, m_IconSize.Height)) - 5, Me.Height - titleMaxHeight - 4)
+                                                 , Me.Width - CInt(IIf(Me.m_icon Is Nothing, 0, m_IconSize.Width)) - 5, Me.Height - titleMaxHeight - 4)
 
 
         format = New StringFormat
@@ -373,6 +376,7 @@ Partial Public Class GalnolorButton
     End Sub
     Private mouseClickTwice As Boolean = False
     <DebuggerStepThrough()> Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
+        MyBase.OnMouseUp(e)
         ' A MouseUp with Clicks > 1, or one flagged by a double-click, never raises
         ' buttonClickEvent, and the flag is reset in either case.
         If e.Clicks > 1 Or mouseClickTwice Then

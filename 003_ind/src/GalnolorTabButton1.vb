@@ -207,32 +207,37 @@ Partial Public Class GalnolorTabButton1
 
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
-            e.Graphics.FillRectangle(New LinearGradientBrush(New Point(0, 0), _
+            Using backBrush As New LinearGradientBrush(New Point(0, 0), _
                                                              New Point(0, Height), _
                                                              RenderColors.ControlButtonBackHighColor(m_RenderMode, m_BackHighColor), _
-                                                             RenderColors.ControlButtonBackLowColor(m_RenderMode, m_BackLowColor)), _
-                                     buttonRect)
+                                                             RenderColors.ControlButtonBackLowColor(m_RenderMode, m_BackLowColor))
+                e.Graphics.FillRectangle(backBrush, buttonRect)
+            End Using
 
-            Dim myPen2 As New Pen(RenderColors.ControlButtonBorderColor(m_RenderMode, m_BackLowColor))
-            e.Graphics.DrawLine(myPen2, 0, Height - 1, Width, Height - 1)
+            Using myPen2 As New Pen(RenderColors.ControlButtonBorderColor(m_RenderMode, m_BackLowColor))
+                e.Graphics.DrawLine(myPen2, 0, Height - 1, Width, Height - 1)
+            End Using
 
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.Default
 
         ElseIf m_Hover Then
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
-            e.Graphics.FillRectangle(New LinearGradientBrush(New Point(0, 0), _
+            Using backBrush As New LinearGradientBrush(New Point(0, 0), _
                                                              New Point(0, Height), _
                                                              RenderColors.ControlButtonBackHighColor(m_RenderMode, m_BackHighColor), _
                                                              RenderColors.ControlButtonBackLowColor(m_RenderMode, m_BackLowColor)), _
-                                     buttonRect)
-
-            e.Graphics.DrawRectangle(New Pen(RenderColors.ControlButtonBorderColor(m_RenderMode, m_BorderColor)), buttonRect)
+                  borderPen As New Pen(RenderColors.ControlButtonBorderColor(m_RenderMode, m_BorderColor))
+                e.Graphics.FillRectangle(backBrush, buttonRect)
+                e.Graphics.DrawRectangle(borderPen, buttonRect)
+            End Using
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.Default
 
         Else
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-            e.Graphics.DrawRectangle(New Pen(RenderColors.ControlButtonBorderColor(m_RenderMode, m_BorderColor)), buttonRect)
+            Using borderPen As New Pen(RenderColors.ControlButtonBorderColor(m_RenderMode, m_BorderColor))
+                e.Graphics.DrawRectangle(borderPen, buttonRect)
+            End Using
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.Default
         End If
 
@@ -369,6 +374,7 @@ Partial Public Class GalnolorTabButton1
 
     <DebuggerStepThrough()> _
     Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+        MyBase.OnMouseUp(e)
 
         ' A double click neither selects nor closes. Clearing the flag lets the next single click
         ' work.
@@ -396,15 +402,15 @@ Partial Public Class GalnolorTabButton1
     End Enum
 
     ''' <summary>
-    ''' The hit area is a fixed 16x16 square, 2 pixels in from the right and top. Rectangle.Contains
-    ''' excludes the right and bottom edges, so with Width 120 it accepts X 102 to 117 and Y 2 to
-    ''' 17.
+    ''' The hit area is the 16x16 square where the close icon is drawn (getCloseIconPosition).
+    ''' Rectangle.Contains excludes the right and bottom edges, so with Width 120 and Height 24 it
+    ''' accepts X 102 to 117 and Y 4 to 19.
     ''' </summary>
     Private Function controlCloseActionClick(ByVal pointclicked As Point) As actionClickedEnum
         Dim rect As New Rectangle
         rect.Width = 16
         rect.Height = 16
-        rect.Offset(Width - rect.Width - 2, 2)
+        rect.Offset(Width - rect.Width - 2, CInt(getCloseIconPosition().Y))
 
         If rect.Contains(pointclicked) Then
             RaiseEvent ButtonCloseClickEvent()

@@ -138,6 +138,7 @@ Public Class GalnolorTabButtonContainer
         Else
             btnLeft.Visible = False
             btnRight.Visible = False
+            pnlButtons.Left = 0
         End If
     End Sub
     Private Sub GalnolorTabButtonContainer_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged

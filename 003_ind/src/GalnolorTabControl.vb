@@ -129,13 +129,16 @@ Public Class GalnolorTabControl
 
             End If
         Next
-        ' The first remaining tab becomes selected; with none left the panel stays empty.
+        ' The first remaining tab becomes selected; with none left the panel stays empty and no
+        ' tab is selected.
         If removeIsSelectedTab Then
             pnlTab.Controls.Clear()
             'selectNext
             If tabCol.Count > 0 Then
                 Dim tb As IndTabInfo = CType(tabCol(0), IndTabInfo)
                 tabSelect(tb.tab)
+            Else
+                SelectedTab = Nothing
             End If
 
         End If
