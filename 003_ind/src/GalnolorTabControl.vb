@@ -24,7 +24,7 @@ Public Class GalnolorTabControl
     End Sub
 
 
-    Public Event tabBeforeAddEvent(ByVal sender As GalnolorTabControl, ByVal tabSelected As GalnolorTabPage, ByVal canAdd As Boolean)
+    Public Event tabBeforeAddEvent(ByVal sender As GalnolorTabControl, ByVal tabSelected As GalnolorTabPage, ByRef canAdd As Boolean)
     Public Event tabAddedEvent(ByVal sender As GalnolorTabControl, ByVal tabSelected As GalnolorTabPage)
 
     Public Event tabSelectedEvent(ByVal sender As GalnolorTabControl, ByVal tabSelected As GalnolorTabPage)
@@ -129,13 +129,16 @@ Public Class GalnolorTabControl
 
             End If
         Next
-        ' The first remaining tab becomes selected; with none left the panel stays empty.
+        ' The first remaining tab becomes selected; with none left the panel stays empty and no
+        ' tab is selected.
         If removeIsSelectedTab Then
             pnlTab.Controls.Clear()
             'selectNext
             If tabCol.Count > 0 Then
                 Dim tb As IndTabInfo = CType(tabCol(0), IndTabInfo)
                 tabSelect(tb.tab)
+            Else
+                SelectedTab = Nothing
             End If
 
         End If
