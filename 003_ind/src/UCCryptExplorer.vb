@@ -581,16 +581,20 @@ Public Class UCCryptExplorer
                             Dim encryptOK As Boolean = Me.FileEncrypt(ibCls_loop)
                         Catch ex As Exception
                             ' Errors are collected per file and the loop goes on with the next
-                            ' item. They are shown together when the run completes.
+                            ' item, with no progress report for this one. They are shown
+                            ' together when the run completes.
                             bgwpLocal.errorList.add(ex, ibCls_loop.lviOriginal)
+                            Continue For
                         End Try
                     ElseIf bgwpLocal.EncryptOrDecrypt = CryptoActionEnum.Decrypt Then
                         Try
                             Dim decryptOK As String = Me.FileDecrypt(ibCls_loop)
                         Catch ex As FileNotDecryptedException
                             bgwpLocal.errorList.add(ex, ibCls_loop.lviOriginal)
+                            Continue For
                         Catch ex As Exception
                             bgwpLocal.errorList.add(ex, ibCls_loop.lviOriginal)
+                            Continue For
                         End Try
                     End If
 
@@ -947,6 +951,12 @@ Public Class UCCryptExplorer
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            ' A folder that cannot be read ends the drop: nothing of it stays for the next one.
+            For Each lvi As ListViewItemEx In Me.lvItemsToAddFromDragDropList
+                Me.LibraryFilesAddedList.Remove(lvi.coFile.FullPath)
+            Next
+            Me.lvItemsToAddFromDragDropList.Clear()
+            Msg.mError(ex, "")
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -1308,6 +1318,11 @@ Public Class UCCryptExplorer
 
             RaiseEvent LvItemAddedCountEvent(listViewItemOperationEnum.addItem, lviCount, Me.lvTreeExp.Items.Count)
         Catch ex As Exception
+            ' As in a drop: a folder that cannot be read leaves nothing for the next load.
+            For Each lvi As ListViewItemEx In Me.lvItemsToAddFromDragDropList
+                Me.LibraryFilesAddedList.Remove(lvi.coFile.FullPath)
+            Next
+            Me.lvItemsToAddFromDragDropList.Clear()
             Throw ex
         Finally
             Me.Cursor = Cursors.Default

@@ -98,6 +98,7 @@ Public Class UCExplorer
 
             ucRecentFilesTab = LoadLibrary(OCGlobal.libraryRecentFilesID)
             ucRecentFilesTab.tabType = GalnolorTabPage.tabTypeEnum.hideOnClose
+            Me.Cursor = Cursors.Default
             Return ucRecentFilesTab.ucLib 'Esta libreria se gestiona desde el tab de cada ucLibrary porque ya tiene que estar cargada para poder sacar los ficheros....
         Else
             'comprobar que esta seleccionada . sino la seleccionamos ......
@@ -109,6 +110,7 @@ Public Class UCExplorer
                 ' reloading the library.
                 UcIndTabCtrl1.addTabPageBase(ucRecentFilesTab, True, "")
             End If
+            Me.Cursor = Cursors.Default
             Return ucRecentFilesTab.ucLib
         End If
     End Function
@@ -202,8 +204,8 @@ Public Class UCExplorer
         End If
     End Sub
     Private Sub SplitMain_DoubleClick(sender As Object, e As EventArgs) Handles SplitMain.DoubleClick
-        ' ExplorerExpand never changes Panel1Collapsed; it only moves the splitter.
-        ExplorerExpand(SplitMain.Panel1Collapsed)
+        ' ExplorerExpand never changes Panel1Collapsed; it only moves the splitter and hides the tree.
+        ExplorerExpand(Not ExpTree1.Visible)
     End Sub
 
     Private Sub imgExplorerTop_Click(sender As Object, e As EventArgs) Handles imgExplorerTop.Click

@@ -53,6 +53,59 @@ Public Class ExplorerTreeTests
     End Sub
 
     ''' <summary>
+    ''' A folder whose subfolder cannot be read, dropped on a library: the error is shown and none of
+    ''' its files is left over for the next drop. The drop reads as an ordinary user (setfsuid), since
+    ''' root reads any folder.
+    ''' </summary>
+    <Fact>
+    Public Sub DroppedFolderWithUnreadableSubfolder_IsShownAndLeavesNothingBehind()
+        Dim folder As String = FolderWithSubfolder()
+        chmod(Directory.CreateDirectory(Path.Combine(folder, "locked")).FullName, 0)
+        Dim other As String = NewFile("other.txt")
+        Dim ta As New T_LibraryTableAdapter
+        ta.Insert("Docs", 0, Date.Now, Date.Now)
+        ShowExplorer()
+        Dim ucLib = explorer.LoadLibrary(ta.GetDataByName("Docs")(0)).ucLib
+        Dim onDragDrop = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim drop = Sub(p As String) onDragDrop.Invoke(ucLib.lvTreeExp, {New DragEventArgs(New DataObject(DataFormats.FileDrop, {p}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+        Dim fsuid As Integer = setfsuid(65534)
+        Try
+            Using answer As New ModalAnswer()
+                drop(folder)
+                Assert.Single(answer.Seen)
+            End Using
+        Finally
+            setfsuid(fsuid)
+        End Try
+        drop(other)
+        Assert.Equal({other}, ucLib.lvTreeExp.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Assert.Equal(1, ucLib.LibraryFilesAddedList.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A double click on the splitter collapses the explorer; a second one brings it back at its width.
+    ''' </summary>
+    <Fact>
+    Public Sub SplitterDoubleClick_CollapsesAndExpandsTheExplorer()
+        ShowExplorer()
+        explorer.SplitMain.SplitterDistance = 200
+        Dim onDoubleClick = GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        onDoubleClick.Invoke(explorer.SplitMain, {EventArgs.Empty})
+        Assert.Equal(34, explorer.SplitMain.SplitterDistance)
+        onDoubleClick.Invoke(explorer.SplitMain, {EventArgs.Empty})
+        Assert.Equal(200, explorer.SplitMain.SplitterDistance)
+        Assert.True(explorer.ExpTree1.Visible)
+    End Sub
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function setfsuid(uid As Integer) As Integer
+    End Function
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function chmod(path As String, mode As Integer) As Integer
+    End Function
+
+    ''' <summary>
     ''' A saved folder that is gone is simply not selected: no box, no list.
     ''' </summary>
     <Fact>

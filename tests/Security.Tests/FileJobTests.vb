@@ -97,6 +97,32 @@ Public Class FileJobTests
         Assert.False(File.Exists(plain))
     End Sub
 
+    ''' <summary>
+    ''' Decrypt and open on a selection where one file was encrypted with another password: only the
+    ''' file that was decrypted is opened (the xdg-open stand-in logs it); the other keeps its lock.
+    ''' </summary>
+    <Fact>
+    Public Sub DecryptAndOpen_OpensOnlyTheDecryptedFiles()
+        AppVars.AppPassword = Pwd
+        Dim bad As String = NewFile("bad.txt", Data), good As String = NewFile("good.txt", Data)
+        Call New Crypto("other-pwd").EncryptOrDecryptFile(bad, bad & ".crypt", CryptoActionEnum.Encrypt)
+        Call New Crypto(Pwd).EncryptOrDecryptFile(good, good & ".crypt", CryptoActionEnum.Encrypt)
+        Dim ucLib = LibraryTab(bad & ".crypt", good & ".crypt")
+        Dim log As String = Path.Combine(tempDir, "opened.log")
+        Environment.SetEnvironmentVariable("STUB_LOG", log)
+        Try
+            Using boxes As New ModalAnswer()
+                ucLib.EncryptOrDecryptSelectedItems(CryptoActionEnum.Decrypt, UCCryptExplorer.DecryptOpenActionEnum.DecryptAndOpen)
+                Assert.True(WaitFor(Function() ucLib.lvTreeExp.Enabled))
+            End Using
+            Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains(good)))
+        Finally
+            Environment.SetEnvironmentVariable("STUB_LOG", Nothing)
+        End Try
+        Assert.Equal({"xdg-open " & good}, File.ReadAllLines(log))
+        Assert.Equal(0, ucLib.lvTreeExp.Items(0).StateImageIndex)
+    End Sub
+
     ''' <summary>Compress: the archive named in the save dialog holds the selected files (7z.exe on PATH).</summary>
     <Fact>
     Public Sub Compress_PutsTheSelectedFilesInTheArchive()

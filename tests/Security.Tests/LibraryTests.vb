@@ -129,6 +129,39 @@ Public Class LibraryTests
     End Sub
 
     ''' <summary>
+    ''' The Recent files tab, opened and selected again, leaves the explorer's cursor as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub RecentFilesTab_LeavesTheDefaultCursor()
+        ShowExplorer()
+        explorer.loadLibraryRecentFiles()
+        Assert.Equal(Cursors.Default, explorer.Cursor)
+        explorer.loadLibraryRecentFiles()
+        Assert.Equal(Cursors.Default, explorer.Cursor)
+    End Sub
+
+    ''' <summary>
+    ''' Closing a library tab with unsaved files: Yes to the save question, and a save that fails
+    ''' (the database file is damaged) is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub ClosingTab_ShowsAFailedSave()
+        ShowExplorer()
+        Dim tab = explorer.LoadLibrary(NewLibrary("Docs"))
+        tab.ucLib.LibraryFilesAddedList.AddIfNotExist(New FileObject(New FileInfo(NewFile("a.txt"))))
+        File.WriteAllText(T_LibraryTableAdapter.DataBaseFile, "damaged")
+        Dim boxes As New List(Of String)
+        Using answer As New ModalAnswer(Sub(f)
+                                            If TypeOf f Is frmDlg Then DirectCast(f, frmDlg).OK_Button.PerformClick() Else boxes.Add(BoxText(f)) : f.Close()
+                                        End Sub)
+            Dim onMouseUp = GetType(GalnolorTabButton1).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            onMouseUp.Invoke(tab.btnTab, {New MouseEventArgs(MouseButtons.Left, 1, tab.btnTab.Width - 10, 10, 0)})
+            Assert.Equal(2, answer.Seen.Count)
+        End Using
+        Assert.Contains("not a database", Assert.Single(boxes))
+    End Sub
+
+    ''' <summary>
     ''' The database tool runs the typed statement: the count of changed rows, or the error.
     ''' </summary>
     <Fact>

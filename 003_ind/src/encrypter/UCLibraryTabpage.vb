@@ -46,14 +46,14 @@ Public Class UCLibraryTabpage
     Private Sub UCLibraryTabpage_tabPageCloseEvent(ByVal tab As GalnolorTabPage, ByVal cancel As Boolean) Handles MyBase.tabPageCloseEvent
         Try
 
-            ' The recent-files pseudo-library is never saved. Any exception is ignored, so closing
+            ' The recent-files pseudo-library is never saved. A failed save is shown, and closing
             ' continues.
             If ucLib.LibraryLoaded.libraryID <> OCGlobal.libraryRecentFilesID.id Then
 
                 Me.ucLib.LibrarySaveWithCheck("")
             End If
         Catch ex As Exception
-
+            ind.win.Msg.mError(ex, "")
         End Try
 
     End Sub
