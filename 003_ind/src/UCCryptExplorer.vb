@@ -777,6 +777,7 @@ Public Class UCCryptExplorer
                 itemToDecrypt.co.SetByFileObject(file)
                 ta1 = New LibraryDataSetTableAdapters.T_FilesTableAdapter
                 ta1.UpdateFileByFullPath(DecryptedFile, file.length, file.dateLastAccess, My.Computer.Name, False, itemToDecrypt.FilePathTo)
+                ta1.Dispose()
                 Return DecryptedFile
             End If
         End If
@@ -804,6 +805,7 @@ Public Class UCCryptExplorer
 
         ta1 = New LibraryDataSetTableAdapters.T_FilesTableAdapter
         ta1.UpdateFileByFullPath(newFileDecrypt, file.length, file.dateLastAccess, My.Computer.Name, False, itemToDecrypt.FilePathTo)
+        ta1.Dispose()
 
         Return newFileDecrypt
 

@@ -214,6 +214,7 @@ Public Class UCLibraryRecents
             ucNewLibrary.Dock = DockStyle.Fill
 
             dlgRes = frmDlg.ShowDialog()
+            frmDlg.Dispose()
             ' Closing the window also returns Cancel, so the list reloads only on other results.
             If dlgRes = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub

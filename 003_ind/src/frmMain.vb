@@ -153,13 +153,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub loadRecentFilesRow()
-        Dim taLibrary As New LibraryDataSetTableAdapters.T_LibraryTableAdapter
-        ' Rows(0) throws when the recent-files query returns no rows; that exception reaches the
-        ' catch in frmMain_Load and is only shown in a message box.
-        Dim libraryRow As LibraryDataSet.T_LibraryRow = taLibrary.GetDtLibraryRecentFiles.Rows(0)
+        Dim libraryRow As LibraryDataSet.T_LibraryRow
+        Using taLibrary As New LibraryDataSetTableAdapters.T_LibraryTableAdapter
+            ' Rows(0) throws when the recent-files query returns no rows; that exception reaches the
+            ' catch in frmMain_Load and is only shown in a message box.
+            libraryRow = taLibrary.GetDtLibraryRecentFiles.Rows(0)
+        End Using
         ' The row belongs to its DataTable, not to the adapter, so it stays usable after the
         ' adapter is disposed.
-        taLibrary.Dispose()
 
         'Asignamos un nombre para poder referirnos al grupo de fciheros
         OCGlobal.libraryRecentFilesID = libraryRow
@@ -173,11 +174,10 @@ Partial Public Class frmMain
 #Region "ExpTree"
     Private Sub ExpTree1_ExpTreeNodeSelected(ByVal pathName As String, ByVal CSI As CShItem) Handles ucExplorerTree.ExpTreeNodeSelected
         If Not CSI Is Nothing Then
-            ' These checks compare the whole attribute value with "=" and "<>", so only an item
-            ' whose attributes equal Directory and that is a drop target enables the button.
-            If CSI.Attributes = IO.FileAttributes.ReadOnly Then
+            ' Only a folder that is not read-only and is a drop target enables the button.
+            If (CSI.Attributes And IO.FileAttributes.ReadOnly) = IO.FileAttributes.ReadOnly Then
                 Me.tsbFolderAdd.Enabled = False
-            ElseIf CSI.Attributes <> IO.FileAttributes.Directory Then
+            ElseIf (CSI.Attributes And IO.FileAttributes.Directory) <> IO.FileAttributes.Directory Then
                 Me.tsbFolderAdd.Enabled = False
             ElseIf CSI.IsDropTarget = False Then
                 Me.tsbFolderAdd.Enabled = False
@@ -394,6 +394,7 @@ Partial Public Class frmMain
     Private Sub mniOpenOptionsWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniOpenOptionsWindow.Click
         Dim myOptions As New frmOptions
         myOptions.ShowDialog()
+        myOptions.Dispose()
     End Sub
 
     Private Sub tsbAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniAbout.Click

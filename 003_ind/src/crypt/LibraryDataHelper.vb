@@ -74,6 +74,7 @@ Namespace crypt
                 ' Uses the inserting command's connection, since @@IDENTITY is scoped to the
                 ' connection that did the insert.
                 Dim newId As Integer = cmd.ExecuteScalar()
+                cmd.Dispose()
 
                 Dim tFilesRow As LibraryDataSet.T_FilesRow
                 tFilesRow = e.Row
@@ -107,7 +108,9 @@ Namespace crypt
 
         ' IDisposable
         Protected Overridable Sub Dispose(disposing As Boolean)
-            If Not Me.disposedValue Then
+            If Not Me.disposedValue AndAlso disposing Then
+                RemoveHandler daFiles.Adapter.RowUpdated, AddressOf HandleRowUpdated
+                daFiles.Dispose()
             End If
             Me.disposedValue = True
         End Sub

@@ -24,9 +24,11 @@ Public Class UcNewLibrary
             ' None keeps the hosting dialog open so the user can pick another name.
             Me.ParentForm.DialogResult = Windows.Forms.DialogResult.None
 
-            ' Only 25016 gets the duplicate-name message. Other SQL CE errors show nothing.
+            ' Only 25016 gets the duplicate-name message. Other SQL CE errors show their own.
             If ex2.NativeError = 25016 Then
                 Msg.mError(UcNewLibraryLang.ExcepDuplicateName, "")
+            Else
+                Msg.mError(ex2, "")
             End If
 
         Catch ex As Exception
