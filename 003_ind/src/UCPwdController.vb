@@ -49,6 +49,11 @@ Partial Public Class UCPwdController
                 ' The stored check value is held in a local; AppPassword is replaced by the typed
                 ' password only after a successful check in normal mode.
                 Dim storedCheck As String = ind.settings.SettingsShortcut.SettingsLink.storedpwd.Trim()
+                ' With storing off, the old password of Change password is checked against the one
+                ' in use.
+                If storedCheck = "" AndAlso pwdAction = pwdActionEnum.changepwd Then
+                    storedCheck = New ind.crypt.Crypto(ind.cte.AppVars.AppPassword).enCryptData("EnUnLugarDeLaManchaDeCuyoNombreNoQuieroAcordarmeNacioUnHidalgoCaballero")
+                End If
                 ' With no stored check value there is nothing to verify against, so focus goes to
                 ' the confirm field for first-time setup.
                 If storedCheck = "" Then
@@ -280,7 +285,9 @@ Partial Public Class UCPwdController
             Dim strMsg As String = ind.lang.UCPwdControllerLang.MessagePwdChange
             frmQuestion = ind.win.Msg.mQuestionDlg(strMsg, ind.lang.UCPwdControllerLang.lbl_pwdTitleNewPwd, ind.win.Msg.MessageIconEnum.Question, frmDlg.FocusButtonEnum.Yes)
             frmQuestion.setFocusOnBtn(frmDlg.FocusButtonEnum.Yes)
-            If frmQuestion.ShowDialog() <> DialogResult.Yes Then
+            dlgResult = frmQuestion.ShowDialog()
+            frmQuestion.Dispose()
+            If dlgResult <> DialogResult.Yes Then
                 Return
             End If
             frmPwd = New Form()
@@ -304,6 +311,7 @@ Partial Public Class UCPwdController
             ucPwd.lblInfoPwd.Visible = True
             ucPwd.Visible = True
             dlgResult = frmPwd.ShowDialog()
+            frmPwd.Dispose()
         Catch ex As Exception
             ind.win.Msg.mError(ex, "")
         End Try

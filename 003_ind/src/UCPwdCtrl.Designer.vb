@@ -36,7 +36,7 @@ Partial Class UCPwdCtrl
         Me.txtPassDecrypt.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassDecrypt.Size = New System.Drawing.Size(176, 31)
         Me.txtPassDecrypt.TabIndex = 1
-        Me.txtPassDecrypt.Text = "123"
+        Me.txtPassDecrypt.Text = ""
         Me.ToolTip1.SetToolTip(Me.txtPassDecrypt, "Introduzca la contraseña para encriptar o desencriptar ficheros")
         '
         'chkShowPwd
