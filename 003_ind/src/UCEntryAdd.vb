@@ -406,8 +406,9 @@ Public Class UCEntryAdd
             ' IndexOf returns -1 when the brace is absent, so both values are -1 only when no
             ' brace follows the cursor. Worked example with "{TAB}{ENTER}": with the cursor at 2,
             ' lbrace is 5 and rbrace is 4, so the insert is refused. With the cursor at 5, lbrace
-            ' is 5 and rbrace is 11, so the insert is allowed.
-            If (rbrace < lbrace) Then
+            ' is 5 and rbrace is 11, so the insert is allowed. With the cursor at 8, inside the last
+            ' key, lbrace is -1 and rbrace is 11, so the insert is refused too.
+            If (rbrace < lbrace) OrElse (lbrace = -1 AndAlso rbrace <> -1) Then
                 lookLeft = False
             ElseIf (rbrace > lbrace) Then
                 lookLeft = True

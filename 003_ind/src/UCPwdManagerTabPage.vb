@@ -6,7 +6,8 @@ Public Class UCPwdManagerTabPage
 
         ' This call is required by the designer.
         InitializeComponent()
-        If Not Me.DesignMode Then
+        ' DesignMode is still False inside the constructor; the license manager tells design time.
+        If System.ComponentModel.LicenseManager.UsageMode <> System.ComponentModel.LicenseUsageMode.Designtime Then
             ' The tab button's text entry comes from UCpwdMngLang.
             Me.initConfigBase(UCpwdMngLang.pwdManagerTabButton)
         End If

@@ -8,7 +8,7 @@ Imports ind.encrypter.AppEventsClass
 ''' <summary>
 ''' Shows the saved logins grouped by category and keeps them in OneCryptPwd.ocpt as DataTable XML,
 ''' with each text field encrypted on its own. Every add, edit or delete rewrites the whole file
-''' from the items in lstViewEnt.
+''' from the items in lstViewEnt and the stored rows that could not be read.
 ''' </summary>
 Public Class UCpwdListView
 
@@ -18,6 +18,11 @@ Public Class UCpwdListView
     ''' process's current directory.
     ''' </summary>
     Private Const OneCryptpwdFile As String = "OneCryptPwd.ocpt"
+    ''' <summary>
+    ''' Stored rows that loadRepository could not turn into items; saveRepository writes them back
+    ''' as they were read.
+    ''' </summary>
+    Private unreadRows As New List(Of DataRow)
 
 #Region "Init"
 
@@ -93,7 +98,7 @@ Public Class UCpwdListView
 
             For Each rw As DataRow In tbl.Rows
                 ' A row that cannot be turned into an item is skipped without a message, so the
-                ' remaining rows still load.
+                ' remaining rows still load; it is kept to be written back on save.
                 Try
                     Dim pwdEntryObj As New pwd.PwdEntryObject(rw, CryptObj)
 
@@ -105,7 +110,7 @@ Public Class UCpwdListView
                     lvi.ImageIndex = lvi.groupPwd
                     lstViewEnt.Items.Add(lvi)
                 Catch ex As Exception
-
+                    unreadRows.Add(rw)
                 End Try
             Next
 
@@ -117,8 +122,8 @@ Public Class UCpwdListView
     End Sub
 
     ''' <summary>
-    ''' Builds a fresh table from every list item and overwrites the file. Text fields are
-    ''' encrypted. The group number and both dates are written as they are.
+    ''' Builds a fresh table from every list item and the unread rows and overwrites the file. Text
+    ''' fields are encrypted. The group number and both dates are written as they are.
     ''' </summary>
     Friend Sub saveRepository()
         Dim tbl As DataTable = configureDataRepository()
@@ -146,6 +151,10 @@ Public Class UCpwdListView
             rw.Item("creationDate") = lviHier.creationDate
 
             tbl.Rows.Add(rw)
+        Next
+        ' Unread rows go back unchanged, unless an item now takes their stored Entry.
+        For Each rw As DataRow In unreadRows
+            If tbl.Rows.Find(rw.Item("Entry")) Is Nothing Then tbl.ImportRow(rw)
         Next
         tbl.AcceptChanges()
         tbl.WriteXml(OneCryptpwdFile)

@@ -154,7 +154,50 @@ Public Class PwdManagerTests
         target.Dispose()
     End Sub
 
+    ' A stored row that cannot be read (its group number is out of range) stays in the store when
+    ' the list is saved again.
+    <Fact>
+    Public Sub UnreadableRow_IsKeptWhenTheListIsSaved()
+        Dim lv = ShowList(Pwd)
+        lv.addEntry(Entry("a", "u", "p", pwdGroupsEnum.bank))
+        lv.addEntry(Entry("b", "u", "p", pwdGroupsEnum.other))
+        lv.ParentForm.Dispose()
+        File.WriteAllText(Store, File.ReadAllText(Store).Replace("<group>6</group>", "<group>9</group>"))
+        lv = ShowList(Pwd)
+        Assert.False(lv.lstViewEnt.Items.ContainsKey("b"))
+        lv.addEntry(Entry("c", "u", "p", pwdGroupsEnum.other))
+        lv.ParentForm.Dispose()
+        Assert.Contains(New ind.crypt.Crypto(Pwd).enCryptData("b"), File.ReadAllText(Store))
+    End Sub
+
+    ' A key link of the special-keys help, clicked (X pointer, xdotool) while the caret is inside the
+    ' last key of the sequence, is refused with a box and leaves the sequence as it was.
+    <Fact>
+    Public Sub AutoTypeKeyLink_IsRefusedInsideTheLastKey()
+        Dim ea As UCEntryAdd = Nothing
+        Using dlg = UCEntryAdd.OpenAsForm(ea), answer As New ModalAnswer()
+            dlg.StartPosition = FormStartPosition.Manual
+            dlg.Show()
+            ea.txtEntryAutoType.TextBoxText = "{TAB}{ENTER}"
+            ea.txtEntryAutoType.TextBox1.Select(8, 0)
+            ClickAt(ea.imgKeyboard, New Drawing.Point(8, 8))
+            Assert.True(WaitFor(Function() ea.pnlAutotype.Visible, 5))
+            ClickAt(ea.rhSequence, ea.rhSequence.GetPositionFromCharIndex(ea.rhSequence.Text.IndexOf("{SPACE}") + 2))
+            WaitFor(Function() answer.Seen.Count > 0 OrElse ea.txtEntryAutoType.TextBoxText <> "{TAB}{ENTER}", 5)
+            Assert.Equal("{TAB}{ENTER}", ea.txtEntryAutoType.TextBoxText)
+            Assert.Single(answer.Seen)
+        End Using
+    End Sub
+
 #Region "Helpers"
+    Private Shared Sub ClickAt(c As Control, p As Drawing.Point)
+        Application.DoEvents()
+        Dim s = c.PointToScreen(p)
+        Using xdotool = Diagnostics.Process.Start("xdotool", String.Format("mousemove {0} {1} click 1", s.X, s.Y))
+            xdotool.WaitForExit()
+        End Using
+    End Sub
+
     Private Shared Function Entry(name As String, user As String, password As String, grp As pwdGroupsEnum) As PwdEntryObject
         Return New PwdEntryObject With {.entry = name, .username = user, .password = password, .groupListView = grp,
                                         .creationDate = Date.Now, .modificationDate = Date.Now}
