@@ -18,10 +18,12 @@ Public Class AppBaseUC
     Friend Overridable Sub MainForm_Closing() Handles mainForm_var.FormClosing
     End Sub
     ''' <summary>
-    ''' The closing hook is wired only when the parent form is a frmMain. Moving the panel to
-    ''' another form keeps the earlier reference.
+    ''' The closing hook is wired only when the parent form is a frmMain. It is looked up again
+    ''' when the handle is created, since a panel inside a container gets its form only when the
+    ''' container is added; a panel moved to another form drops the earlier hook.
     ''' </summary>
-    Private Sub AppBaseUC_ParentChanged(sender As Object, e As EventArgs) Handles Me.ParentChanged
+    Private Sub AppBaseUC_ParentChanged(sender As Object, e As EventArgs) Handles Me.ParentChanged, Me.HandleCreated
+        mainForm_var = Nothing
         If Not Me.ParentForm Is Nothing Then
             If TypeOf Me.ParentForm Is frmMain Then
                 mainForm_var = DirectCast(Me.ParentForm, frmMain)
@@ -34,9 +36,8 @@ Public Class AppBaseUC
                 Return Nothing
             End If
             If Me.ParentForm IsNot Nothing Then
-                ' DirectCast throws InvalidCastException if the panel sits on any form other than
-                ' frmMain.
-                Return DirectCast(Me.ParentForm, frmMain)
+                ' Nothing when the panel sits on any form other than frmMain.
+                Return TryCast(Me.ParentForm, frmMain)
             End If
 
             Return Nothing
