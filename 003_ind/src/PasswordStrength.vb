@@ -26,7 +26,7 @@ Public Class PasswordStrength
     ''' Starts at one point and adds one per rule met. Length under 4 returns early, and a
     ''' 4-character password gets no length point. For example, "Abcde1" scores 1+1+1+1+1+1 = 6
     ''' (VeryStrong). A digit matches both \d+ and [0-9], so it adds two points, and the total can
-    ''' reach 9.
+    ''' reach 9; anything above 6 is returned as VeryStrong.
     ''' </summary>
     Function CheckStrength(ByVal password As String) As PasswordScore
 
@@ -69,11 +69,11 @@ Public Class PasswordStrength
             score += 1
         End If
 
-        If System.Text.RegularExpressions.Regex.IsMatch(password, "[*,?,_,~,-,£,(,)]") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(password, "[*,?,_,~,\-,£,(,)]") Then
             score += 1
         End If
 
-        Return CType(score, PasswordScore)
+        Return CType(Math.Min(score, PasswordScore.VeryStrong), PasswordScore)
 
     End Function
     ''' <summary>
@@ -199,9 +199,9 @@ Public Class PasswordStrength
             End If
         Next
 
-        ' Checks the 23 lowercase triples "abc" to "xyz", forward and reversed. Each triple counts
+        ' Checks the 24 lowercase triples "abc" to "xyz", forward and reversed. Each triple counts
         ' once, however often it occurs.
-        For s = 0 To 22
+        For s = 0 To 23
             Dim text As String
             Dim reversetext As String
 

@@ -132,14 +132,16 @@ Public Class frmOptions
             psI.Arguments = "install OneCryptCtxExplorer.dll -codebase "
             psI.UseShellExecute = True
             psI.WindowStyle = ProcessWindowStyle.Hidden
-            Dim p As Process = System.Diagnostics.Process.Start(psI)
+            Using p As Process = System.Diagnostics.Process.Start(psI)
+            End Using
         Else
             Dim psI As New ProcessStartInfo()
             psI.FileName = ctxFile
             psI.Arguments = "uninstall OneCryptCtxExplorer.dll  "
             psI.UseShellExecute = True
             psI.WindowStyle = ProcessWindowStyle.Hidden
-            Dim p As Process = System.Diagnostics.Process.Start(psI)
+            Using p As Process = System.Diagnostics.Process.Start(psI)
+            End Using
             'create dll to explorer integration (needs framework 4)
         End If
     End Sub

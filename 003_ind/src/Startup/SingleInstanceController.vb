@@ -52,7 +52,7 @@ Namespace Global.Startup
             Try
                 controller.Run(Environment.GetCommandLineArgs.Skip(1).ToArray())
             Catch ex As Exception
-
+                Msg.mError(ex, "")
             End Try
 
         End Sub

@@ -10,6 +10,7 @@ Partial Class UCMessage
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing Then aTimer.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try

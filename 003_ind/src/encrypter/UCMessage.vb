@@ -38,7 +38,8 @@ Public Class UCMessage
         If (Me.InvokeRequired) Then
 
             Me.Invoke(New MethodInvoker(AddressOf changeVisibility))
-        Else
+        ElseIf Not aTimer.Enabled Then
+            ' A message set meanwhile restarted the timer: it hides the control later.
             Me.Visible = False
         End If
 
@@ -57,8 +58,9 @@ Public Class UCMessage
             aTimer.Start()
         Else
             ' Setting Interval on a running timer restarts its count, so each later message stays
-            ' about 3 seconds.
+            ' about 3 seconds; a stopped timer (the control already shown) is started again.
             aTimer.Interval = 3000
+            aTimer.Start()
           
         End If
 

@@ -32,11 +32,15 @@ lpszShortPath As StringBuilder, ByVal cchBuffer As UInteger) As UInteger
 
         ' Adds a OneCrypt verb for every file type. It is written whatever progID is.
         Using keyshell As RegistryKey = Registry.ClassesRoot.CreateSubKey("*")
-            keyshell.CreateSubKey("Shell\OneCrypt\Command").SetValue("", System.Windows.Forms.Application.ExecutablePath & " ""%1""")
+            Using keyCommand As RegistryKey = keyshell.CreateSubKey("Shell\OneCrypt\Command")
+                keyCommand.SetValue("", System.Windows.Forms.Application.ExecutablePath & " ""%1""")
+            End Using
 
         End Using
 
-        Registry.ClassesRoot.CreateSubKey(extension).SetValue("", progID)
+        Using keyExtension As RegistryKey = Registry.ClassesRoot.CreateSubKey(extension)
+            keyExtension.SetValue("", progID)
+        End Using
 
         If (progID IsNot Nothing) AndAlso (progID.Length > 0) Then
             Using key As RegistryKey = Registry.ClassesRoot.CreateSubKey(progID)
@@ -45,13 +49,17 @@ lpszShortPath As StringBuilder, ByVal cchBuffer As UInteger) As UInteger
                 End If
                 If (icon IsNot Nothing) Then
                     ' The icon path is stored in short 8.3 form.
-                    key.CreateSubKey("DefaultIcon").SetValue("", ToShortPathName(icon))
+                    Using keyIcon As RegistryKey = key.CreateSubKey("DefaultIcon")
+                        keyIcon.SetValue("", ToShortPathName(icon))
+                    End Using
                 End If
 
                 If (application IsNot Nothing) Then
                     ' The application argument only decides whether the verb is written. The
                     ' command always runs this executable with the file path in quotes.
-                    key.CreateSubKey("Shell\Decrypt with OneCrypt\Command").SetValue("", System.Windows.Forms.Application.ExecutablePath & " ""%1""")
+                    Using keyCommand As RegistryKey = key.CreateSubKey("Shell\Decrypt with OneCrypt\Command")
+                        keyCommand.SetValue("", System.Windows.Forms.Application.ExecutablePath & " ""%1""")
+                    End Using
                 End If
             End Using
         End If
@@ -120,7 +128,9 @@ lpszShortPath As StringBuilder, ByVal cchBuffer As UInteger) As UInteger
     ''' <remarks>IsAssociated(".exe")</remarks>
     Public Shared Function IsAssociated(ByVal extension As String) As Boolean
         ' The extension is not normalised here, so it must include the leading dot.
-        Return (Registry.ClassesRoot.OpenSubKey(extension, False) IsNot Nothing)
+        Using key As RegistryKey = Registry.ClassesRoot.OpenSubKey(extension, False)
+            Return (key IsNot Nothing)
+        End Using
     End Function
 
     ''' <summary>
