@@ -173,9 +173,8 @@ Public Class UCEntryAdd
 
             entryObj.entryName = txtEntryName.TextBoxText.Trim
             entryObj.UserName = txtEntryUserName.TextBoxText.Trim
-            ' Leading and trailing spaces are dropped from the password as from other fields.
-            ' Notes are kept as typed.
-            entryObj.Password = txtEntryPwd.TextBoxText.Trim
+            ' The password and the notes are kept as typed.
+            entryObj.Password = txtEntryPwd.TextBoxText
             entryObj.Url = txtEntryURL.TextBoxText.Trim()
             entryObj.AutoTypeSequence = txtEntryAutoType.TextBoxText.Trim()
             entryObj.modificationDate = DateTime.Now

@@ -187,7 +187,7 @@ Public Class LibraryTests
 
     ''' <summary>
     ''' Closing a library tab with unsaved files: Yes to the save question, and a save that fails
-    ''' (the database file is damaged) is shown.
+    ''' (the database file is damaged) is shown, and the tab stays open with its changes.
     ''' </summary>
     <Fact>
     Public Sub ClosingTab_ShowsAFailedSave()
@@ -204,6 +204,8 @@ Public Class LibraryTests
             Assert.Equal(2, answer.Seen.Count)
         End Using
         Assert.Contains("not a database", Assert.Single(boxes))
+        Assert.False(tab.IsDisposed)
+        Assert.True(tab.ucLib.checkChanges)
     End Sub
 
     ''' <summary>

@@ -46,14 +46,15 @@ Public Class UCLibraryTabpage
     Private Sub UCLibraryTabpage_tabPageCloseEvent(ByVal tab As GalnolorTabPage, ByRef cancel As Boolean) Handles MyBase.tabPageCloseEvent
         Try
 
-            ' The recent-files pseudo-library is never saved. A failed save is shown, and closing
-            ' continues.
+            ' The recent-files pseudo-library is never saved. A failed save is shown, and the tab
+            ' stays open with its changes.
             If ucLib.LibraryLoaded.libraryID <> OCGlobal.libraryRecentFilesID.id Then
 
                 Me.ucLib.LibrarySaveWithCheck("")
             End If
         Catch ex As Exception
             ind.win.Msg.mError(ex, "")
+            cancel = True
         End Try
 
     End Sub

@@ -381,11 +381,11 @@ Public Class Crypto
         If System.Text.RegularExpressions.Regex.IsMatch(password, "[.,!,@,#,$,%,^,&]") Then
             score += 1
         End If
-        If System.Text.RegularExpressions.Regex.IsMatch(password, "[*,?,_,~,-,£,(,)]") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(password, "[*,?,_,~,\-,£,(,)]") Then
             score += 1
         End If
 
-        Return CType(score, PasswordScore)
+        Return CType(Math.Min(score, PasswordScore.VeryStrong), PasswordScore)
     End Function
     Public Shared Function ValidatePasswordQuality(ByVal pwd As String, _
     Optional ByVal minLength As Integer = 8, _
