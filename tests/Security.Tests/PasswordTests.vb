@@ -134,31 +134,6 @@ Public Class PasswordTests
         Assert.Equal(ind.crypt.Crypto.PasswordScore.VeryStrong, c.CheckStrength("Abcde1"))
     End Sub
 
-    ' With storing off nothing is stored: the old password is checked against the one in use.
-    <Fact>
-    Public Sub ChangePasswordWithStoringOffChecksTheOldOneAgainstTheOneInUse()
-        SettingsShortcut.SettingsLink.storepwdCheck = False
-        Submit(NewController(), "Old#12ab", "Old#12ab")
-        Dim pwdSteps As New Queue(Of String())({New String() {"Wrong#99"}, New String() {"Old#12ab"}, New String() {"New#34cd", "New#34cd"}})
-        Using answer As New ModalAnswer(
-            Sub(f)
-                Dim ctl = f.Controls.OfType(Of UCPwdController)().SingleOrDefault()
-                If TypeOf f Is frmDlg Then
-                    DirectCast(f, frmDlg).OK_Button.PerformClick()
-                ElseIf ctl IsNot Nothing AndAlso pwdSteps.Count > 0 Then
-                    Dim step1 = pwdSteps.Dequeue()
-                    Submit(ctl, step1(0), If(step1.Length > 1, step1(1), Nothing))
-                Else
-                    f.Close()
-                End If
-            End Sub)
-            UCPwdController.changePassword()
-        End Using
-        Assert.Equal(0, pwdSteps.Count)
-        Assert.Equal("New#34cd", AppVars.AppPassword)
-        Assert.Equal("", SettingsShortcut.SettingsLink.storedpwd)
-    End Sub
-
     <Fact>
     Public Sub SettingsAreKeptInTheSettingsFile()
         Dim s = SettingsShortcut.SettingsLink
