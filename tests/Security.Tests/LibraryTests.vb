@@ -32,9 +32,7 @@ Public Class LibraryTests
 
     ''' <summary>A left click at the right end of an entry, where its close button is drawn.</summary>
     Private Shared Sub ClickCloseButton(entry As UCLibraryRecentElement)
-        Dim button As GalnolorButton = entry.GalnolorButton1
-        Dim onMouseUp = GetType(GalnolorButton).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        onMouseUp.Invoke(button, {New MouseEventArgs(MouseButtons.Left, 1, button.Width - 18, 18, 0)})
+        MouseUpAt(entry.GalnolorButton1, entry.GalnolorButton1.Width - 18, 18)
     End Sub
 
     <Fact>
@@ -199,8 +197,7 @@ Public Class LibraryTests
         Using answer As New ModalAnswer(Sub(f)
                                             If TypeOf f Is frmDlg Then DirectCast(f, frmDlg).OK_Button.PerformClick() Else boxes.Add(BoxText(f)) : f.Close()
                                         End Sub)
-            Dim onMouseUp = GetType(GalnolorTabButton1).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            onMouseUp.Invoke(tab.btnTab, {New MouseEventArgs(MouseButtons.Left, 1, tab.btnTab.Width - 10, 10, 0)})
+            MouseUpAt(tab.btnTab, tab.btnTab.Width - 10, 10)
             Assert.Equal(2, answer.Seen.Count)
         End Using
         Assert.Contains("not a database", Assert.Single(boxes))
