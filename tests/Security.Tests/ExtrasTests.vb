@@ -85,6 +85,8 @@ Public Class ExtrasTests
         Dim registered = Function() File.Exists(Path.Combine(appDir, "srm-registry.txt")) AndAlso
                              File.ReadAllText(Path.Combine(appDir, "srm-registry.txt")).Contains(Path.Combine(appDir, "OneCryptCtxExplorer.dll"))
         AppVars.chkIntegrateInWindowsMenu = True
+        frmOptions.AsociateApplicationExtensions(True)
+        Assert.True(WaitFor(registered))
         Using f As New frmOptions, answer As New ModalAnswer()
             f.Show()
             Dim chk = Ctl(Of CheckBox)(f, "chkIntegrateInWindowsMenu")
