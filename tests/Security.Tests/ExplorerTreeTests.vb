@@ -1,7 +1,6 @@
 Imports System.Diagnostics
 Imports System.Drawing
 Imports ind
-Imports ind.LibraryDataSetTableAdapters
 Imports ind.settings
 
 ''' <summary>
@@ -25,10 +24,7 @@ Public Class ExplorerTreeTests
     <Fact>
     Public Sub FolderDraggedFromTheTree_AddsAllItsFiles()
         Dim folder As String = FolderWithSubfolder()
-        Dim ta As New T_LibraryTableAdapter
-        ta.Insert("Docs", 0, Date.Now, Date.Now)
-        ShowExplorer()
-        Dim ucLib = explorer.LoadLibrary(ta.GetDataByName("Docs")(0)).ucLib
+        Dim ucLib = OpenNewLibrary()
         Assert.True(explorer.ExpTree1.ExpandANode(folder))
         ' The folder's node lies deep in the tree: widen the tree so that it can be seen
         explorer.SplitMain.SplitterDistance = 420
@@ -62,22 +58,17 @@ Public Class ExplorerTreeTests
         Dim folder As String = FolderWithSubfolder()
         chmod(Directory.CreateDirectory(Path.Combine(folder, "locked")).FullName, 0)
         Dim other As String = NewFile("other.txt")
-        Dim ta As New T_LibraryTableAdapter
-        ta.Insert("Docs", 0, Date.Now, Date.Now)
-        ShowExplorer()
-        Dim ucLib = explorer.LoadLibrary(ta.GetDataByName("Docs")(0)).ucLib
-        Dim onDragDrop = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim drop = Sub(p As String) onDragDrop.Invoke(ucLib.lvTreeExp, {New DragEventArgs(New DataObject(DataFormats.FileDrop, {p}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+        Dim ucLib = OpenNewLibrary()
         Dim fsuid As Integer = setfsuid(65534)
         Try
             Using answer As New ModalAnswer()
-                drop(folder)
+                DropFiles(ucLib.lvTreeExp, folder)
                 Assert.Single(answer.Seen)
             End Using
         Finally
             setfsuid(fsuid)
         End Try
-        drop(other)
+        DropFiles(ucLib.lvTreeExp, other)
         Assert.Equal({other}, ucLib.lvTreeExp.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
         Assert.Equal(1, ucLib.LibraryFilesAddedList.Count)
     End Sub

@@ -20,12 +20,8 @@ Public Class FileJobTests
     ''' A new library opened in a tab, with the files dropped on its list and saved, as a user does.
     ''' </summary>
     Private Function LibraryTab(ParamArray files As String()) As UCCryptExplorer
-        Dim ta As New T_LibraryTableAdapter
-        ta.Insert("Docs", 0, Date.Now, Date.Now)
-        ShowExplorer()
-        Dim ucLib = explorer.LoadLibrary(ta.GetDataByName("Docs")(0)).ucLib
-        Dim onDragDrop = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        onDragDrop.Invoke(ucLib.lvTreeExp, {New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+        Dim ucLib = OpenNewLibrary()
+        DropFiles(ucLib.lvTreeExp, files)
         ucLib.LibrarySave("")
         For Each item As ListViewItem In ucLib.lvTreeExp.Items
             item.Selected = True

@@ -96,6 +96,20 @@ Public MustInherit Class ExplorerTestBase
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Una libreria nueva, Docs, abierta en una pestaña del explorador.</summary>
+    Protected Function OpenNewLibrary() As ind.UCCryptExplorer
+        Dim ta As New ind.LibraryDataSetTableAdapters.T_LibraryTableAdapter
+        ta.Insert("Docs", 0, Date.Now, Date.Now)
+        ShowExplorer()
+        Return explorer.LoadLibrary(ta.GetDataByName("Docs")(0)).ucLib
+    End Function
+
+    ''' <summary>Suelta las rutas dadas sobre el control, como las suelta el explorador.</summary>
+    Protected Shared Sub DropFiles(target As Control, ParamArray paths As String())
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(target, {New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+    End Sub
+
     ''' <summary>Un fichero nuevo en la carpeta temporal, con el contenido dado.</summary>
     Protected Function NewFile(name As String, Optional data As Byte() = Nothing) As String
         Dim p As String = Path.Combine(tempDir, name)
