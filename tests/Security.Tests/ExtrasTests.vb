@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports Microsoft.Win32
 Imports ind
 Imports ind.cte
@@ -84,9 +85,13 @@ Public Class ExtrasTests
         Dim appDir As String = My.Application.Info.DirectoryPath
         Dim registered = Function() File.Exists(Path.Combine(appDir, "srm-registry.txt")) AndAlso
                              File.ReadAllText(Path.Combine(appDir, "srm-registry.txt")).Contains(Path.Combine(appDir, "OneCryptCtxExplorer.dll"))
+        ' Start installed, and wait for srm itself: an install still writing the file would undo
+        ' the uninstall below.
+        Using p As Process = Process.Start(Path.Combine(appDir, "srm.exe"), "install OneCryptCtxExplorer.dll -codebase")
+            p.WaitForExit()
+        End Using
+        Assert.True(registered())
         AppVars.chkIntegrateInWindowsMenu = True
-        frmOptions.AsociateApplicationExtensions(True)
-        Assert.True(WaitFor(registered))
         Using f As New frmOptions, answer As New ModalAnswer()
             f.Show()
             Dim chk = Ctl(Of CheckBox)(f, "chkIntegrateInWindowsMenu")
