@@ -1,14 +1,7 @@
 using System;
 using System.Diagnostics;
 using KeePass.Util;
-using KeePassLib;
-using System.Security.Cryptography;
-
 using System.Windows.Forms;
-using KeePassLib.Cryptography;
-using System.Security.Permissions;
-using System.Diagnostics.SymbolStore;
-using System.Runtime.Remoting;
 namespace KeePassLib
 {
     class test
