@@ -26,7 +26,7 @@ Imports System.Diagnostics
 <COMServerAssociation(AssociationType.AllFilesAndFolders)>
 Public Class OneCryptContextMenu
     Inherits SharpContextMenu
-    Private pwdForDecrytp As String = ""
+    Private pwdForCrypt As String = ""
     Private errorList As ErrorVisorHelper
     Public ReadOnly Property SelectedItems As IEnumerable(Of String)
         Get
@@ -78,7 +78,6 @@ Public Class OneCryptContextMenu
         itemOpenUI.Image = My.Resources.oneCrypt_16
         AddHandler itemOpenUI.Click, AddressOf OpenInUICommand
 
-        'Add the items to languajes
         itemLangRoot.DropDownItems.Add(itemLangEncrypt1)
         itemLangRoot.DropDownItems.Add(itemLangDesencrypt2)
         itemLangRoot.DropDownItems.Add(itemLangDesencryptAndOpen)
@@ -144,19 +143,19 @@ Public Class OneCryptContextMenu
     ''' Recursive walk that adds files only, never folders. A folder's own files come before those
     ''' of its subfolders.
     ''' </summary>
-    Private Sub OpenInUI(ByVal SelectedItemPathsToEncrypt As IEnumerable(Of String), ByVal filesList As System.Collections.ArrayList)
+    Private Sub OpenInUI(ByVal SelectedItemPathsToOpen As IEnumerable(Of String), ByVal filesList As System.Collections.ArrayList)
         Dim attr As IO.FileAttributes
         Dim archivos() As String
         Dim directorios() As String
-        For Each itemPathToEnrypt As String In SelectedItemPathsToEncrypt
-            attr = IO.File.GetAttributes(itemPathToEnrypt)
+        For Each itemPath As String In SelectedItemPathsToOpen
+            attr = IO.File.GetAttributes(itemPath)
             If (attr And IO.FileAttributes.Directory) = IO.FileAttributes.Directory Then
-                archivos = IO.Directory.GetFiles(itemPathToEnrypt)
+                archivos = IO.Directory.GetFiles(itemPath)
                 OpenInUI(archivos, filesList)
-                directorios = IO.Directory.GetDirectories(itemPathToEnrypt)
+                directorios = IO.Directory.GetDirectories(itemPath)
                 OpenInUI(directorios, filesList)
             Else
-                filesList.Add(itemPathToEnrypt)
+                filesList.Add(itemPath)
             End If
         Next
     End Sub
@@ -170,7 +169,7 @@ Public Class OneCryptContextMenu
             frmCryptMDE.configure(Crypto.CryptoActionEnum.Encrypt)
             Dim dr As DialogResult = frmCryptMDE.ShowDialog()
             If dr = DialogResult.OK Then
-                pwdForDecrytp = frmCryptMDE.txtPassDecrypt.Text.Trim()
+                pwdForCrypt = frmCryptMDE.txtPassDecrypt.Text.Trim()
             Else
                 Return
             End If
@@ -179,32 +178,29 @@ Public Class OneCryptContextMenu
             errorList = New ErrorVisorHelper
             encryptFiles(SelectedItems)
             If errorList.errorList.Count > 0 Then ind.frmErrorVisor.ShowVisor(errorList).ShowDialog()
-            pwdForDecrytp = ""
+            pwdForCrypt = ""
         Catch ex As Exception
             Msg.mError(ex, "")
         End Try
         ' Cleared again here because the reset inside the Try is skipped when an exception is
         ' thrown.
-        pwdForDecrytp = ""
+        pwdForCrypt = ""
     End Sub
     Public Sub encryptFiles(ByVal SelectedItemPathsToEncrypt As IEnumerable(Of String))
         Dim attr As IO.FileAttributes
         Dim archivos() As String
         Dim directorios() As String
-        For Each itemPathToEnrypt As String In SelectedItemPathsToEncrypt
-            attr = IO.File.GetAttributes(itemPathToEnrypt)
+        For Each itemPath As String In SelectedItemPathsToEncrypt
+            attr = IO.File.GetAttributes(itemPath)
             If (attr And IO.FileAttributes.Directory) = IO.FileAttributes.Directory Then
-                archivos = IO.Directory.GetFiles(itemPathToEnrypt)
+                archivos = IO.Directory.GetFiles(itemPath)
                 encryptFiles(archivos)
-                directorios = IO.Directory.GetDirectories(itemPathToEnrypt)
+                directorios = IO.Directory.GetDirectories(itemPath)
                 encryptFiles(directorios)
             Else
                 Try
-                    Dim pwd As String
-                    Dim fullPath As String = itemPathToEnrypt
-                    Dim fi As System.IO.FileInfo = New System.IO.FileInfo(fullPath)
-                    Dim currentExtension As String = fi.Extension
-                    fi = Nothing
+                    Dim fullPath As String = itemPath
+                    Dim currentExtension As String = New System.IO.FileInfo(fullPath).Extension
                     ' Already encrypted files are skipped, so encrypting a folder twice does not
                     ' encrypt them again.
                     If currentExtension = "." & AppConst.fileCryptExtension Then
@@ -214,8 +210,7 @@ Public Class OneCryptContextMenu
                     ' The output sits beside the source with the extension appended, e.g. "a.pdf"
                     ' plus the extension.
                     Dim newPath As String = fullPath & "." & AppConst.fileCryptExtension
-                    pwd = Me.pwdForDecrytp
-                    Dim cm As New Crypto(pwd)
+                    Dim cm As New Crypto(Me.pwdForCrypt)
                     cm.EncryptOrDecryptFile(fullPath, newPath, Crypto.CryptoActionEnum.Encrypt)
                 Catch ex As Exception
                     errorList.add(ex)
@@ -242,19 +237,19 @@ Public Class OneCryptContextMenu
     ''' Returns False when the dialog is cancelled and True once the walk has finished.
     ''' </summary>
     Private Function decryptFiles(Optional ByVal openAfterdecrypt As Boolean = False) As Boolean
-        pwdForDecrytp = ""
+        pwdForCrypt = ""
         Dim frmCryptMDE = New frmCtxMenuDecrypt
         frmCryptMDE.configure(Crypto.CryptoActionEnum.Decrypt)
         Dim dr As DialogResult = frmCryptMDE.ShowDialog()
         If dr = DialogResult.OK Then
-            pwdForDecrytp = frmCryptMDE.txtPassDecrypt.Text.Trim()
+            pwdForCrypt = frmCryptMDE.txtPassDecrypt.Text.Trim()
         Else
             Return False
         End If
         errorList = New ErrorVisorHelper
         decryptFiles(Me.SelectedItems, openAfterdecrypt)
         If errorList.errorList.Count > 0 Then ind.frmErrorVisor.ShowVisor(errorList).ShowDialog()
-        pwdForDecrytp = ""
+        pwdForCrypt = ""
         Return True
     End Function
     ''' <summary>
@@ -264,18 +259,16 @@ Public Class OneCryptContextMenu
         Dim attr As IO.FileAttributes
         Dim archivos() As String
         Dim directorios() As String
-        For Each itemPathToEnrypt As String In SelectedItemPathsToDecrypt
-            attr = IO.File.GetAttributes(itemPathToEnrypt)
+        For Each itemPath As String In SelectedItemPathsToDecrypt
+            attr = IO.File.GetAttributes(itemPath)
             If (attr And IO.FileAttributes.Directory) = IO.FileAttributes.Directory Then
-                archivos = IO.Directory.GetFiles(itemPathToEnrypt)
+                archivos = IO.Directory.GetFiles(itemPath)
                 decryptFiles(archivos, openAfterdecrypt)
-                directorios = IO.Directory.GetDirectories(itemPathToEnrypt)
+                directorios = IO.Directory.GetDirectories(itemPath)
                 decryptFiles(directorios, openAfterdecrypt)
             Else
                 Try
-                    Dim cm As Crypto
-                    Dim pwd As String
-                    Dim fullPath As String = itemPathToEnrypt
+                    Dim fullPath As String = itemPath
                     Dim fi As System.IO.FileInfo = New System.IO.FileInfo(fullPath)
                     Dim newName As String = ""
                     ' Strips the crypt extension to restore the name, e.g. "a.pdf" plus the
@@ -286,8 +279,7 @@ Public Class OneCryptContextMenu
                         newName = fi.Name
                     End If
                     Dim newPath As String = IO.Path.Combine(fi.DirectoryName, newName)
-                    pwd = Me.pwdForDecrytp
-                    cm = New Crypto(pwd)
+                    Dim cm As New Crypto(Me.pwdForCrypt)
                     cm.EncryptOrDecryptFile(fullPath, newPath, Crypto.CryptoActionEnum.Decrypt)
                     ' A file is opened only when its decrypt call returned without an exception.
                     If (openAfterdecrypt = True) Then

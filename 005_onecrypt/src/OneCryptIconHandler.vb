@@ -9,9 +9,7 @@ Public Class OneCryptIconHandler
     Inherits SharpIconHandler
 
     Protected Overrides Function GetIcon(smallIcon As Boolean, iconSize As UInt32) As Icon
-        Dim ico As Icon = Nothing
-        ico = My.Resources.lock_server
         ' One icon resource serves every size and is scaled to the square size the shell asks for.
-        Return SharpIconHandler.GetIconSpecificSize(ico, New Size(CInt(iconSize), CInt(iconSize)))
+        Return SharpIconHandler.GetIconSpecificSize(My.Resources.lock_server, New Size(CInt(iconSize), CInt(iconSize)))
     End Function
 End Class
