@@ -8,7 +8,7 @@ namespace KeePassLib
     {
         public void testentry()
         {
-            PwEntryObj entry = null;
+            PwEntry entry = null;
             try
             {
                 using (Form f = new Form())

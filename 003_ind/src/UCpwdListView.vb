@@ -445,7 +445,7 @@ Public Class UCpwdListView
 
             KeePass.Util.HotKeyManager.Initialize(Me.ParentForm)
 
-            Dim pe As KeePassLib.PwEntryObj = New KeePassLib.PwEntryObj
+            Dim pe As KeePassLib.PwEntry = New KeePassLib.PwEntry
             pe.AutoTypeSequence = lviHier.AutoTypeSequence
             pe.Strings.Set("UserName", New KeePassLib.Security.ProtectedString(lviHier.UserName))
             pe.Strings.Set("Password", New KeePassLib.Security.ProtectedString(lviHier.Password))

@@ -19,7 +19,7 @@ namespace KeePass.Util
         /// <summary>
         /// Returns false when no window has the focus to type into.
         /// </summary>
-        public static bool PerformIntoPreviousWindow(Form fCurrent, PwEntryObj pe, object pdContext)
+        public static bool PerformIntoPreviousWindow(Form fCurrent, PwEntry pe, object pdContext)
         {
             if (pe == null) throw new ArgumentNullException("pe");
             string keys = ExpandSequence(pe);
@@ -45,7 +45,7 @@ namespace KeePass.Util
         /// <summary>
         /// The sequence in SendKeys syntax; field values are escaped so they are typed as text.
         /// </summary>
-        internal static string ExpandSequence(PwEntryObj pe)
+        internal static string ExpandSequence(PwEntry pe)
         {
             string seq = string.IsNullOrEmpty(pe.AutoTypeSequence) ? DefaultSequence : pe.AutoTypeSequence;
             StringBuilder sb = new StringBuilder();
@@ -62,7 +62,7 @@ namespace KeePass.Util
             return sb.ToString();
         }
 
-        private static string ExpandToken(string token, PwEntryObj pe)
+        private static string ExpandToken(string token, PwEntry pe)
         {
             string name = token, count = null;
             int sp = token.IndexOf(' ');

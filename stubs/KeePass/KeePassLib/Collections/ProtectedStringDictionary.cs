@@ -1,5 +1,5 @@
 // Stand-in for KeePassLib.Collections.ProtectedStringDictionary (KeePass): the named fields of an
-// entry ("UserName", "Password", ...), as PwEntryObj.Strings.
+// entry ("UserName", "Password", ...), as PwEntry.Strings.
 using System;
 using System.Collections.Generic;
 using KeePassLib.Security;

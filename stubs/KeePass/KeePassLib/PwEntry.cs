@@ -1,10 +1,10 @@
-// Stand-in for KeePassLib's password entry (KeePass), named PwEntryObj as the program calls it:
+// Stand-in for KeePassLib.PwEntry (KeePass), the password entry:
 // the auto-type sequence and the named fields auto-type reads.
 using KeePassLib.Collections;
 
 namespace KeePassLib
 {
-    public sealed class PwEntryObj
+    public sealed class PwEntry
     {
         /// <summary>Keystroke sequence; empty means AutoType.DefaultSequence.</summary>
         public string AutoTypeSequence { get; set; } = string.Empty;
