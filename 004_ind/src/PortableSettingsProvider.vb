@@ -64,7 +64,7 @@ Public Class PortableSettingsProvider
                 Dim targetType As Type = pi.PropertyType
                 value = Convert.ChangeType(value, targetType)
                 ' Assign value
-                pi.SetValue(CType(Me, Object), value, Nothing)
+                pi.SetValue(Me, value, Nothing)
             End If
 
         Next
@@ -160,7 +160,7 @@ Public Class PortableSettingsProvider
 
         ' Create/Modify the value
         Dim value As Object
-        value = propVal.GetValue(CType(Me, Object), Nothing)
+        value = propVal.GetValue(Me, Nothing)
         Dim s As String = CType(value, String)
         If SettingNode IsNot Nothing Then
 

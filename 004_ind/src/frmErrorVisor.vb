@@ -62,11 +62,11 @@ Public Class frmErrorVisor
         End If
     End Sub
 
-    Public Function addItem(ByVal cFile As ind.tools.[error].ErrorHelper) As ListViewItem
+    Public Function addItem(ByVal eh As ind.tools.[error].ErrorHelper) As ListViewItem
         Dim liNew As New ListViewItem
-        liNew.Text = cFile.errNumber
-        If cFile.error_exception IsNot Nothing Then
-            liNew.ToolTipText = cFile.error_exception.Message
+        liNew.Text = eh.errNumber
+        If eh.error_exception IsNot Nothing Then
+            liNew.ToolTipText = eh.error_exception.Message
         End If
 
         ' Column order matches lvFieldErrEnum, and enum values are SubItems indices, where index 0
@@ -75,22 +75,22 @@ Public Class frmErrorVisor
             liNew.SubItems.Add("")
         Next
 
-        liNew.SubItems.Item(lvFieldErrEnum.err_number_forlist).Text = cFile.errNumber
-        liNew.SubItems.Item(lvFieldErrEnum.err_type).Text = getErrorTypeForIU(cFile.errType)
+        liNew.SubItems.Item(lvFieldErrEnum.err_number_forlist).Text = eh.errNumber
+        liNew.SubItems.Item(lvFieldErrEnum.err_type).Text = getErrorTypeForIU(eh.errType)
 
         ' Without fileObj the name, path and type cells stay empty.
-        If cFile.fileObj IsNot Nothing Then
-            liNew.SubItems.Item(lvFieldErrEnum.name).Text = cFile.fileObj.FileName
-            liNew.SubItems.Item(lvFieldErrEnum.path).Text = cFile.fileObj.FullPath
-            liNew.SubItems.Item(lvFieldErrEnum.type).Text = cFile.fileObj.extension
+        If eh.fileObj IsNot Nothing Then
+            liNew.SubItems.Item(lvFieldErrEnum.name).Text = eh.fileObj.FileName
+            liNew.SubItems.Item(lvFieldErrEnum.path).Text = eh.fileObj.FullPath
+            liNew.SubItems.Item(lvFieldErrEnum.type).Text = eh.fileObj.extension
         End If
 
         ' The exception message wins over error_msg. The tooltip too is set only from an
         ' exception.
-        If cFile.error_exception IsNot Nothing Then
-            liNew.SubItems.Item(lvFieldErrEnum.error_message).Text = cFile.error_exception.Message
+        If eh.error_exception IsNot Nothing Then
+            liNew.SubItems.Item(lvFieldErrEnum.error_message).Text = eh.error_exception.Message
         Else
-            liNew.SubItems.Item(lvFieldErrEnum.error_message).Text = cFile.error_msg
+            liNew.SubItems.Item(lvFieldErrEnum.error_message).Text = eh.error_msg
         End If
 
         Return liNew

@@ -21,7 +21,7 @@ Public Class ListViewHelper
     ''' <summary>
     ''' Ata la fila al FileObject y escribe sus celdas. Name es la ruta completa (las busquedas por
     ''' clave del listview la usan) y Tag el id de la base de datos. Tamaño y fecha van como texto que
-    ''' FileObject vuelve a leer (setLenghtValueValidator y la fecha en la cultura actual).
+    ''' FileObject vuelve a leer (setLengthValueValidator y la fecha en la cultura actual).
     ''' </summary>
     Public Shared Sub ListViewItemFillByObject(ByVal lvi As ListViewItemEx, ByVal fileObj As FileObject)
         lvi.coFile = fileObj

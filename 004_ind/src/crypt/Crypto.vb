@@ -24,22 +24,22 @@ Public Class Crypto
 
 
     Private rijndael As System.Security.Cryptography.RijndaelManaged
-    Sub New(hash As String)
+    Sub New(password As String)
         rijndael = New System.Security.Cryptography.RijndaelManaged
-        If hash Is Nothing OrElse hash = "" Then
+        If password Is Nothing OrElse password = "" Then
             Throw (New Exception(lang.CoreLang.Crypto_PwdEmptyException))
         Else
-            RedimBytes(hash)
+            RedimBytes(password)
             crpEnc = rijndael.CreateEncryptor(key, IV)
             crpDec = rijndael.CreateDecryptor(key, IV)
 
         End If
     End Sub
-    Private Sub RedimBytes(hash As String)
+    Private Sub RedimBytes(password As String)
         Dim memstream As New IO.MemoryStream
         Dim streamwriter As New System.IO.StreamWriter(memstream)
         ReDim key(15), IV(15)
-        streamwriter.Write(hash)
+        streamwriter.Write(password)
         streamwriter.Flush()
         memstream.Position = 0
         memstream.Read(key, 0, key.Length)
@@ -49,7 +49,6 @@ Public Class Crypto
     End Sub
 
     Public Function EncryptData2(inp As String) As String
-        Dim outpu, outtext As String
         Dim byteoutput As Byte()
         Dim memstream As New System.IO.MemoryStream
         Dim cryptstream As New System.Security.Cryptography.CryptoStream(memstream, crpEnc, System.Security.Cryptography.CryptoStreamMode.Write)
@@ -61,9 +60,7 @@ Public Class Crypto
         streamwriter.Close()
         cryptstream.Close()
         memstream.Close()
-        outpu = Convert.ToBase64String(byteoutput)
-        outtext = outpu
-        Return outtext
+        Return Convert.ToBase64String(byteoutput)
     End Function
 
     Public Function DecryptData2(inp As String) As String
@@ -74,8 +71,7 @@ Public Class Crypto
         Dim countbytes As Integer = cryptstream.Read(outputbyte, 0, outputbyte.Length)
         cryptstream.Close()
         memstream.Close()
-        Dim decrypted As String = System.Text.Encoding.UTF8.GetString(outputbyte, 0, countbytes)
-        Return decrypted
+        Return System.Text.Encoding.UTF8.GetString(outputbyte, 0, countbytes)
     End Function
 
     ''' <summary>
@@ -107,8 +103,7 @@ Public Class Crypto
         If string2Decrypt Is Nothing Then Return ""
         If string2Decrypt.Length = 0 Then Return ""
 
-        Dim bytesIn As Byte() = Convert.FromBase64String(string2Decrypt)
-        Return DecryptData(bytesIn)
+        Return DecryptData(Convert.FromBase64String(string2Decrypt))
     End Function
     ''' <summary>
     ''' Use Rijndael to decrypt a byte array.

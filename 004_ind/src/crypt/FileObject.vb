@@ -105,14 +105,14 @@ Public Class FileObject 'It encapsulates a file object. It contains a file and m
         ' Tag is converted to Integer implicitly and throws if it is not numeric. Subitem indexes
         ' follow lvFieldEnum.
         id = listViewItemSource.Tag
-        FileName = listViewItemSource.SubItems(0).Text
-        FullPath = listViewItemSource.SubItems(1).Text
+        FileName = listViewItemSource.SubItems(lvFieldEnum.name).Text
+        FullPath = listViewItemSource.SubItems(lvFieldEnum.path).Text
         CheckIFileisCrypted(FullPath)
         ' The length column holds display text such as "4 KB", so it is parsed back to bytes.
-        setLenghtValueValidator(listViewItemSource.SubItems(3).Text)
+        setLengthValueValidator(listViewItemSource.SubItems(lvFieldEnum.Length).Text)
         ' Parsed with the current culture; text in another date format throws.
-        dateLastAccess = listViewItemSource.SubItems(4).Text
-        ComputerLastAccess = listViewItemSource.SubItems(5).Text
+        dateLastAccess = listViewItemSource.SubItems(lvFieldEnum.dateLastAccess).Text
+        ComputerLastAccess = listViewItemSource.SubItems(lvFieldEnum.ComputerLastAccess).Text
     End Sub
 
     Public Sub New(ByVal id As Integer, ByVal name As String, ByVal FileNamePathQualified As String, ByVal size As Long, ByVal lastAccess As DateTime, ByVal Computer As String)
@@ -159,8 +159,7 @@ Public Class FileObject 'It encapsulates a file object. It contains a file and m
         Dim auxExtensionFull As String = Path.GetExtension(fullpath)
         If (auxExtensionFull = "." & AppConst.fileCryptExtension) = True Then
             Dim FileNamePathwithoutlastExtension = Path.GetFileNameWithoutExtension(fullpath)
-            Dim fileExtension = Path.GetExtension(FileNamePathwithoutlastExtension)
-            extension = fileExtension
+            extension = Path.GetExtension(FileNamePathwithoutlastExtension)
             state = Crypto.CryptoActionEnum.ActionEncrypt 'We should encrypt the file to retrieve the metadatas
         Else
             extension = auxExtensionFull
@@ -199,7 +198,7 @@ Public Class FileObject 'It encapsulates a file object. It contains a file and m
 
     'Returns length in bytes for the users and cache it to the property lenght.
     ' The idea is to send to the user the value of "1 Mb" o "4 Mb" ,but we could pass to the given property 
-    Public Sub setLenghtValueValidator(ByVal lenStr As String)
+    Public Sub setLengthValueValidator(ByVal lenStr As String)
         ' Examples: "512 bytes" gives 512, "2 KB" gives 2048, "3 MB" gives 3145728, "100" gives
         ' 100. A remainder that is not a number throws.
         Dim lenStrUpper As String = lenStr.ToUpper ' Should always be all uppercase but Not necessary.
@@ -239,8 +238,7 @@ Public Class FileObject 'It encapsulates a file object. It contains a file and m
         If ext <> ("." & AppConst.fileCryptExtension) Then Return FileNameWithExtension
 
         'If filename is .crypt we will remove extension 
-        Dim FileName As String = FileNameWithExtension.Replace(ext, "")
-        Return FileName
+        Return FileNameWithExtension.Replace(ext, "")
 
     End Function
 

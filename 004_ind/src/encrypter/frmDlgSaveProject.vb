@@ -34,7 +34,7 @@ Public Class frmDlgSaveProject
         Me.Close()
     End Sub
 
-    Private Sub frmDlg_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmDlgSaveProject_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         ' Update all UI texts
         myAppEvents_LanguageChangedEvent()
     End Sub

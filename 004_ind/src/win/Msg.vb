@@ -55,8 +55,7 @@ Public Module Msg
         If caption = "" Then
             caption = captionForMessage
         End If
-        Dim res As DialogResult = MessageBox.Show(message, caption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-        Return res
+        Return MessageBox.Show(message, caption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
     End Function
 
     Public Function mQuestionDlg(message As String, Optional caption As String = "", _

@@ -18,7 +18,7 @@ Public Class ErrorVisorHelper
     ''' Add an error to the list
     ''' </summary>
     ''' <param name="error_exception">The exception</param>
-    ''' <param name="lviFile">The FileObject if so</param>
+    ''' <param name="lviFile">The file's list row if so</param>
     Public Sub add(ByVal error_exception As Exception, Optional ByVal lviFile As System.Windows.Forms.ListViewItem = Nothing)
         ' With a row, ErrorHelper builds a FileObject from it; a row whose Tag or columns cannot
         ' be parsed throws here and nothing is added.
@@ -102,8 +102,7 @@ Public Class ErrorHelper
 
         ' Without a row fileObj stays Nothing.
         If lviFile IsNot Nothing Then
-            Dim fo As New FileObject(lviFile)
-            fileObj = fo
+            fileObj = New FileObject(lviFile)
 
         End If
 
