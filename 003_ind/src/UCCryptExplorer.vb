@@ -74,7 +74,7 @@ Public Class UCCryptExplorer
     ''' <remarks></remarks>
     Public Event FileEncryptedEvent(ByVal fileName As String, ByVal filePath As String, ByVal action As CryptoActionEnum)
 
-    Private Sub myAppEvents_FileEncryptedEvent(ByVal fileName As String, ByVal filePath As String, ByVal action As CryptoActionEnum) Handles Me.FileEncryptedEvent
+    Private Sub UCCryptExplorer_FileEncryptedEvent(ByVal fileName As String, ByVal filePath As String, ByVal action As CryptoActionEnum) Handles Me.FileEncryptedEvent
         If action = CryptoActionEnum.Decrypt Then
             Me.tssFileName.Text = String.Format(UILang.frmMain_myAppEvents_FileEncryptedEvent_Dec, fileName, filePath)
         Else
@@ -88,13 +88,13 @@ Public Class UCCryptExplorer
     ''' 2º paso de la carga.Asigna la libreria que se va a cargar en el explorador.
     ''' 1º paso se hizo en el container(TabPage) cuando llamo al initConfigEx
     ''' </summary>
-    ''' <param name="LibraryPathToOpen"></param>
+    ''' <param name="libraryToOpen"></param>
     ''' <remarks></remarks>
-    Public Sub initConfig(ByVal LibraryPathToOpen As LibraryDataSet.T_LibraryRow)
+    Public Sub initConfig(ByVal libraryToOpen As LibraryDataSet.T_LibraryRow)
         '' 2º Paso.Carga de los datos desde disco a partir de la referencia a la libreria
-        LibraryLoad(LibraryPathToOpen)
+        LibraryLoad(libraryToOpen)
         '' Libreria abierta (por el momento,si sale una vez que se acaba implementar la vista en cuatro o mas ventanas.. hacer un bucle por las ventanas)
-        Me.lblEncryptedLib.Text = LibraryPathToOpen.Name
+        Me.lblEncryptedLib.Text = libraryToOpen.Name
 
     End Sub
 #End Region
@@ -261,8 +261,6 @@ Public Class UCCryptExplorer
     End Sub
 
     Private Sub lvTreeExp_ItemSelectionChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles lvTreeExp.ItemSelectionChanged
-        Dim count As Integer = Me.lvTreeExp.SelectedItems.Count
-
         RaiseEvent lvItemSelectedEvent(Me.lvTreeExp.SelectedItems)
     End Sub
 
@@ -301,11 +299,11 @@ Public Class UCCryptExplorer
 
         End Try
     End Sub
-    Private Sub lv1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvTreeExp.DoubleClick
+    Private Sub lvTreeExp_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvTreeExp.DoubleClick
         Dim lvCtrl As ListView = CType(sender, ListView)
-        Dim cSc As ListView.SelectedListViewItemCollection = lvCtrl.SelectedItems
+        Dim lvCol As ListView.SelectedListViewItemCollection = lvCtrl.SelectedItems
         Try
-            Dim fPath As String = cSc.Item(0).SubItems(1).Text
+            Dim fPath As String = lvCol.Item(0).SubItems(1).Text
             If Not IO.File.Exists(fPath) Then
                 ' This dialog is relabelled. Its OK button removes the item from the library, and
                 ' nothing is deleted from disk.
@@ -317,7 +315,7 @@ Public Class UCCryptExplorer
                 Dim result As DialogResult = dlg.ShowDialog()
                 If result = Windows.Forms.DialogResult.Yes Then
                     '' Quitamos el elemento de la lista
-                    Dim lvi As ListViewItemEx = CType(cSc.Item(0), ListViewItemEx)
+                    Dim lvi As ListViewItemEx = CType(lvCol.Item(0), ListViewItemEx)
                     LviRemove(lvi)
                 End If
                 Return
@@ -340,7 +338,6 @@ Public Class UCCryptExplorer
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim count As Integer
             count = lvCtrl.SelectedItems.Count
-            Dim lvCol As ListView.SelectedListViewItemCollection = lvCtrl.SelectedItems
             If count = 0 Then
                 ' With nothing selected, the menu is taken off so a right-click on empty space
                 ' shows nothing.
@@ -356,8 +353,6 @@ Public Class UCCryptExplorer
         End If
     End Sub
     Private Sub mniOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniOpen.Click
-        Dim count As Integer
-        count = Me.lvTreeExp.SelectedItems.Count
         Dim lvCol As ListView.SelectedListViewItemCollection = Me.lvTreeExp.SelectedItems
         For Each lvi As ListViewItemEx In lvCol
             Dim fullPath As String = lvi.SubItems(1).Text
@@ -561,8 +556,7 @@ Public Class UCCryptExplorer
     Private Sub EncryptDecryptSelectedItems_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) _
     Handles BackgroundWorker1.DoWork
         Dim bgwpLocal As BackGroundWorkItemsToParams = CType(e.Argument, BackGroundWorkItemsToParams)
-        Dim worker As BackgroundWorker = CType(sender, BackgroundWorker)
-        bgwpLocal.worker = worker
+        bgwpLocal.worker = CType(sender, BackgroundWorker)
         bgwpLocal.e = e
         e.Result = bgwpLocal
         Dim num As Integer = 0
@@ -578,7 +572,7 @@ Public Class UCCryptExplorer
                     '' Desencriptamos dependiendo del requerimiento.
                     If bgwpLocal.EncryptOrDecrypt = CryptoActionEnum.Encrypt Then
                         Try
-                            Dim encryptOK As Boolean = Me.FileEncrypt(ibCls_loop)
+                            Me.FileEncrypt(ibCls_loop)
                         Catch ex As Exception
                             ' Errors are collected per file and the loop goes on with the next
                             ' item, with no progress report for this one. They are shown
@@ -588,7 +582,7 @@ Public Class UCCryptExplorer
                         End Try
                     ElseIf bgwpLocal.EncryptOrDecrypt = CryptoActionEnum.Decrypt Then
                         Try
-                            Dim decryptOK As String = Me.FileDecrypt(ibCls_loop)
+                            Me.FileDecrypt(ibCls_loop)
                         Catch ex As FileNotDecryptedException
                             bgwpLocal.errorList.add(ex, ibCls_loop.lviOriginal)
                             Continue For
@@ -622,7 +616,7 @@ Public Class UCCryptExplorer
         ibCls.co.forceRaiseEvent()
         RaiseEvent FileEncryptedEvent(ibCls.co.FileName, ibCls.co.FullPath, ibCls.CryptoAction)
     End Sub
-    Private Sub EncryptSelectedItems_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+    Private Sub EncryptDecryptSelectedItems_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
             Me.progress.Hide()
             Me.progress.Dispose()
@@ -724,7 +718,6 @@ Public Class UCCryptExplorer
             End If
 
         End If
-        Dim errorList As New ErrorVisorHelper
         '' Mantenemos la opcion global,...
         openAfterDecryptFlag = AppVars.chkOpenAfterDecrypt
         '' Si utilizan el boton de desencriptar..se desactivara la opcion global a ON
@@ -757,7 +750,7 @@ Public Class UCCryptExplorer
     End Sub
     Private Function FileDecrypt(ByVal itemToDecrypt As ItemBagCls) As String
 
-        Dim fileName, directoryPath, newFileName, extension, filePath As String
+        Dim fileName, directoryPath, extension, filePath As String
         Dim fInfo As System.IO.FileInfo
         Dim file As FileObject
         Dim myCrypto As Crypto
@@ -765,9 +758,7 @@ Public Class UCCryptExplorer
         filePath = itemToDecrypt.FilePathTo
         '' Extraemos el nombre con la ruta (con todas las extensiones)
         fileName = System.IO.Path.GetFileNameWithoutExtension(filePath)
-        newFileName = System.IO.Path.GetFileName(filePath)
         directoryPath = System.IO.Path.GetDirectoryName(filePath)
-        file = Nothing
         '' Directorio del fichero completo + su nombre completo
         If Not System.IO.File.Exists(filePath) Then
             Dim DecryptedFile As String = System.IO.Path.Combine(directoryPath, fileName)
@@ -882,11 +873,9 @@ Public Class UCCryptExplorer
         ListViewHelper.ListViewItemFillByObject(lvi, cFile)
         '' Es importante que se haga despues de tener el objeto inserado porque si no lvi.NewSub genera un nuevo texto vacio...
 
-        Dim shellInfo As ExpTreeLib.ShellDll.ShellAPI.SHFILEINFO = getSHFILEINFO(cFile.FileName)
         ' iIcon indexes the system image list, which is attached to lvTreeExp in
         ' lvTreeExp_HandleCreated.
-        lvi.ImageIndex = shellInfo.iIcon
-        shellInfo = Nothing
+        lvi.ImageIndex = getSHFILEINFO(cFile.FileName).iIcon
         Return lvi
     End Function
     Public Shared Function getSHFILEINFO(ByVal fullpath As String) As ExpTreeLib.ShellDll.ShellAPI.SHFILEINFO
@@ -919,7 +908,6 @@ Public Class UCCryptExplorer
             If e.Data.GetDataPresent(DataFormats.FileDrop) Then
                 '' Ficheros a Añadir
                 Dim fileList() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
-                Dim startTime As Date = Date.Now
                 For Each file2Load As String In fileList
                     Me.AddToListFromDragDrop(file2Load)
                 Next
@@ -963,7 +951,7 @@ Public Class UCCryptExplorer
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub ListBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvTreeExp.DragEnter
+    Private Sub lvTreeExp_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvTreeExp.DragEnter
         ' Always Copy, whatever is dragged. The first drag over the list also closes the
         ' assistant.
         e.Effect = DragDropEffects.Copy
@@ -1034,7 +1022,7 @@ Public Class UCCryptExplorer
 
         Return True
     End Function
-    Private Sub ExpList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvTreeExp.KeyUp
+    Private Sub lvTreeExp_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvTreeExp.KeyUp
         If e.KeyCode = Keys.Delete Then
             Me.lvTreeExp.BeginUpdate()
             Dim count As Integer = Me.lvTreeExp.SelectedItems.Count
@@ -1120,13 +1108,10 @@ Public Class UCCryptExplorer
         End If
         '' Si todo va bien
         If checkChanges() = False Then Return True
-        Dim startTime As Date
         Try
             Me.Cursor = Cursors.WaitCursor
             Me.Refresh()
-            startTime = Date.Now
-            Dim lvt = Me.lvTreeExp
-            Dim lviListCount As Integer = lvt.Items.Count
+            Dim lviListCount As Integer = Me.lvTreeExp.Items.Count
             '' Inserts
             If Me.LibraryFilesAddedList.Count > 0 Then
                 Dim added As Integer = Me.LibraryFilesAddedList.Count
@@ -1150,7 +1135,7 @@ Public Class UCCryptExplorer
             End If
             '' Deletes
             If Me.LibraryFilesRemovedList.Count > 0 Then
-                Dim added As Integer = Me.LibraryFilesRemovedList.Count
+                Dim removed As Integer = Me.LibraryFilesRemovedList.Count
                 Dim num As Integer = 0
                 Dim ta As New LibraryDataSetTableAdapters.T_Library_FilesTableAdapter
                 '' Modificamos en la base de datos los items como borrados(importante)
@@ -1161,7 +1146,7 @@ Public Class UCCryptExplorer
                     If file.id > 0 Then
                         ta.DeleteByLibraryIdAndFileId(Me.LibraryLoaded.libraryID, file.id)
                         num = num + 1
-                        Me.tssFileCount.Text = String.Format("Removing {0} file of {1} to library", num, added)
+                        Me.tssFileCount.Text = String.Format("Removing {0} file of {1} to library", num, removed)
                     End If
                 Next
                 '' Lo eliminamos del diccionario original
@@ -1193,25 +1178,23 @@ Public Class UCCryptExplorer
     ''' <summary>
     ''' Metodo Principal que a partir de la fila de una libreria carga sus ficheros en el explorador
     ''' </summary>
-    ''' <param name="LibraryFilePath2Load"></param>
-    Public Function LibraryLoad(ByVal LibraryFilePath2Load As LibraryDataSet.T_LibraryRow) As Boolean
+    ''' <param name="libraryToLoad"></param>
+    Public Function LibraryLoad(ByVal libraryToLoad As LibraryDataSet.T_LibraryRow) As Boolean
         Try
             '' Cursor de espera
             Me.Cursor = Cursors.WaitCursor
             '' Vaciamos el listview
             Me.lvTreeExp.Items.Clear()
             '' Actualmente insertados
-            Dim startTime As Date = Date.Now
             Dim lviListArr As New ArrayList()
             '' Identificador de libreria para cargar y referencia
 
-            Me.LibraryLoaded = New LibraryObj(LibraryFilePath2Load.Name, LibraryFilePath2Load.id)
+            Me.LibraryLoaded = New LibraryObj(libraryToLoad.Name, libraryToLoad.id)
 
             '' DataRow del explorador
-            Dim DS As New LibraryDataSet
             Dim ta1 As New LibraryDataSetTableAdapters.T_FilesTableAdapter
             Dim dtReg As LibraryDataSet.T_FilesDataTable
-            dtReg = ta1.GetDTByLibraryID(LibraryFilePath2Load.id)
+            dtReg = ta1.GetDTByLibraryID(libraryToLoad.id)
             '' Almacenaremos los valores en este array
             For Each dr As LibraryDataSet.T_FilesRow In dtReg.Rows
                 Try
@@ -1224,7 +1207,7 @@ Public Class UCCryptExplorer
                     ' only after its list item is built.
                     co = OCGlobal.FileObjCollection.Item(dr.FileNamePathQualified)
                     If co Is Nothing Then
-                        co = New FileObject(dr.id, dr.Name, dr.FileNamePathQualified, CLng(dr.size), dr.lastAccess, dr.Computer)
+                        co = New FileObject(dr.id, dr.Name, dr.FileNamePathQualified, dr.size, dr.lastAccess, dr.Computer)
                         yaCargado = False
                     Else
                         yaCargado = True
@@ -1276,7 +1259,6 @@ Public Class UCCryptExplorer
         Try
             If Not IO.File.Exists(projectFilePath2Load) Then Throw New IO.FileNotFoundException(String.Format(UILang.FileNotFoundException, projectFilePath2Load))
 
-            Dim startTime As Date = Date.Now
 
             Dim lviListArr As New ArrayList()
 

@@ -79,7 +79,7 @@ Public Class UCExplorer
             tab = New UCLibraryRecentsTabPage
             tab.tabType = GalnolorTabPage.tabTypeEnum.fixed
             tab.UcLibraryRecents1.ucExplorer1 = Me
-            Dim TabInfo = UcIndTabCtrl1.addTabPageBase(tab, True, "")
+            UcIndTabCtrl1.addTabPageBase(tab, True, "")
 
             tab.UcLibraryRecents1.initUClibraryRecentsAfterLoad()
         Else
@@ -96,7 +96,7 @@ Public Class UCExplorer
         If ucRecentFilesTab Is Nothing Then
 
 
-            ucRecentFilesTab = LoadLibrary(OCGlobal.libraryRecentFilesID)
+            ucRecentFilesTab = LoadLibrary(OCGlobal.libraryRecentFilesRow)
             ucRecentFilesTab.tabType = GalnolorTabPage.tabTypeEnum.hideOnClose
             Me.Cursor = Cursors.Default
             Return ucRecentFilesTab.ucLib 'Esta libreria se gestiona desde el tab de cada ucLibrary porque ya tiene que estar cargada para poder sacar los ficheros....
@@ -120,7 +120,7 @@ Public Class UCExplorer
         If tab Is Nothing Then
             tab = New UCPwdManagerTabPage
             tab.tabType = GalnolorTabPage.tabTypeEnum.fixed
-            Dim TabInfo = UcIndTabCtrl1.addTabPageBase(tab, True, "")
+            UcIndTabCtrl1.addTabPageBase(tab, True, "")
 
 
         Else

@@ -39,7 +39,7 @@ Public Class UCLibraryRecentElement
     End Sub
 
 
-    Private Sub btnLnkDelete_clicked(sender As Object) Handles GalnolorButton1.ButtonCloseClickEvent
+    Private Sub GalnolorButton1_ButtonCloseClick(sender As Object) Handles GalnolorButton1.ButtonCloseClickEvent
         ' The owner asks for confirmation before anything is deleted.
         ucLibraryRecents.LibraryDelete(Me.libraryObj.id, libraryObj.Name)
     End Sub

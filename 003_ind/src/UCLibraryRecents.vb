@@ -53,7 +53,7 @@ Public Class UCLibraryRecents
             For Each row As LibraryDataSet.T_LibraryRow In dtLibraries.Rows
                 ' The recent files row is kept out of the list because it is shown as a pinned
                 ' entry above it.
-                If row.id <> libraryRecentFilesID.id Then
+                If row.id <> libraryRecentFilesRow.id Then
                     addLibraryRecent(row)
                 End If
             Next
@@ -70,7 +70,7 @@ Public Class UCLibraryRecents
         Try
             ' The recent files entry only opens its view. It does not stamp an access date or
             ' reload the list.
-            If libraryToLoad.id <> libraryRecentFilesID.id Then
+            If libraryToLoad.id <> libraryRecentFilesRow.id Then
 
                 Me.ucExplorer1.LoadLibrary(libraryToLoad)
 
@@ -88,7 +88,7 @@ Public Class UCLibraryRecents
                 'UPDATE LibraryRecentsPanel
                 loadRecentLibraries()
             Else
-                If libraryToLoad.id = libraryRecentFilesID.id Then
+                If libraryToLoad.id = libraryRecentFilesRow.id Then
                     Me.ucExplorer1.loadLibraryRecentFiles()
                 End If
             End If
@@ -103,7 +103,7 @@ Public Class UCLibraryRecents
 
         If libraryToLoad Is Nothing Then Exit Sub
 
-        Dim libraryFilePath As String = libraryToLoad.Name
+        Dim libraryName As String = libraryToLoad.Name
         Dim butLibrarianRecent As New UCLibraryRecentElement(Me, libraryToLoad)
 
         ' Existing elements move down by the new element's height, 44 px by default, before the
@@ -116,7 +116,7 @@ Public Class UCLibraryRecents
         butLibrarianRecent.Width = Me.pnlFlowRecent1.Width
         butLibrarianRecent.Visible = True
 
-        butLibrarianRecent.GalnolorButton1.RemoveItemToolTip = lang.UCLibraryLang.LibraryDeleteToolTipMessage & " " & libraryFilePath
+        butLibrarianRecent.GalnolorButton1.RemoveItemToolTip = lang.UCLibraryLang.LibraryDeleteToolTipMessage & " " & libraryName
         butLibrarianRecent.GalnolorButton1.ttip = Me.ToolTip1
 
         pnlFlowRecent1.Controls.Add(butLibrarianRecent)
@@ -138,7 +138,7 @@ Public Class UCLibraryRecents
     End Sub
     Private Sub addLibraryRecentFiles()
 
-        Dim butLibrarianRecent As New UCLibraryRecentElement(Me, libraryRecentFilesID)
+        Dim butLibrarianRecent As New UCLibraryRecentElement(Me, libraryRecentFilesRow)
 
         butLibrarianRecent.GalnolorButton1.titleSub = ""
 

@@ -81,7 +81,7 @@ Partial Public Class UCIndTabCtrl
                 Dim TabPageToReturn = DirectCast(tabInfo.tab, UCLibraryTabpage)
                 ' The recent files view is a library tab whose loaded id equals the reserved
                 ' recent files id.
-                If TabPageToReturn.ucLib.LibraryLoaded.libraryID = OCGlobal.libraryRecentFilesID.id Then
+                If TabPageToReturn.ucLib.LibraryLoaded.libraryID = OCGlobal.libraryRecentFilesRow.id Then
                     Return TabPageToReturn
                 End If
             End If

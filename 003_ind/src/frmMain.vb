@@ -163,7 +163,7 @@ Partial Public Class frmMain
         ' adapter is disposed.
 
         'Asignamos un nombre para poder referirnos al grupo de fciheros
-        OCGlobal.libraryRecentFilesID = libraryRow
+        OCGlobal.libraryRecentFilesRow = libraryRow
         ' The name is set on the same row object stored in OCGlobal, so the global reference sees
         ' it too.
         libraryRow.Name = UILang.LibraryRecentsFiles
@@ -277,9 +277,8 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Function LoadLibrary(ByVal LibraryPathToOpen As LibraryDataSet.T_LibraryRow) As UCLibraryTabpage
-        Dim newLibraryTab As UCLibraryTabpage = UcExplorer1.LoadLibrary(LibraryPathToOpen)
-        Return newLibraryTab
+    Private Function LoadLibrary(ByVal libraryToOpen As LibraryDataSet.T_LibraryRow) As UCLibraryTabpage
+        Return UcExplorer1.LoadLibrary(libraryToOpen)
     End Function
 
     Private Sub loadLastLibraryOrDefault()

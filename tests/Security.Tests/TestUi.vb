@@ -86,7 +86,7 @@ Public MustInherit Class ExplorerTestBase
 
     Public Sub New()
         ind.LibraryDataSetTableAdapters.TableAdapterBase.DataBaseFile = Path.Combine(tempDir, "Library.sdf")
-        ind.crypt.OCGlobal.libraryRecentFilesID = New ind.LibraryDataSetTableAdapters.T_LibraryTableAdapter().GetDtLibraryRecentFiles()(0)
+        ind.crypt.OCGlobal.libraryRecentFilesRow = New ind.LibraryDataSetTableAdapters.T_LibraryTableAdapter().GetDtLibraryRecentFiles()(0)
         ind.settings.SettingsShortcut.SettingsLink.ExplorerLastFolder = ""
         host.Controls.Add(explorer)
     End Sub

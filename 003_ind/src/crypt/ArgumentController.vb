@@ -18,10 +18,7 @@ Public Class ArgumentController
 
         Try
 
-            Dim argMsg As String
             Dim len As Integer
-
-            argMsg = "Arg: " & args.Count
 
             len = args.Count
             Select Case len

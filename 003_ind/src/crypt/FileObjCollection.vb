@@ -18,10 +18,7 @@ Namespace crypt
         Default Public Property Item(ByVal keyFilePath As String) As FileObject
             Get
                 'me.key es el pathandfile sin cifrar (elimina el "encrypted" de la extensión)
-                Dim keyFilePathClean As String
-                keyFilePathClean = getkeyFilePathClean(keyFilePath)
-
-                Return CType(Dictionary(keyFilePathClean), FileObject)
+                Return CType(Dictionary(getkeyFilePathClean(keyFilePath)), FileObject)
             End Get
             Set(ByVal Value As FileObject)
                 ' The key argument is ignored on set; the key always comes from the value's own
@@ -61,10 +58,7 @@ Namespace crypt
         End Sub
 
         Public Function Contains(ByVal keyFilePath As String) As Boolean
-            Dim keyFilePathClean As String
-            keyFilePathClean = getkeyFilePathClean(keyFilePath)
-
-            Return Dictionary.Contains(keyFilePathClean)
+            Return Dictionary.Contains(getkeyFilePathClean(keyFilePath))
         End Function
 
         Public Sub Remove(ByVal keyFilePath As String)
@@ -85,10 +79,7 @@ Namespace crypt
             ' A path such as "C:\a.txt" followed by "." and the crypt extension maps to
             ' "C:\a.txt"; any other path is returned unchanged. A null path throws.
             If keyFilePath.EndsWith("." & cte.AppConst.fileCryptExtension) Then
-                Dim keyFilePathClean As String
-                keyFilePathClean = keyFilePath.Replace("." & cte.AppConst.fileCryptExtension, "")
-
-                Return keyFilePathClean
+                Return keyFilePath.Replace("." & cte.AppConst.fileCryptExtension, "")
             End If
             Return keyFilePath
         End Function

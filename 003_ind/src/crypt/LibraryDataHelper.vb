@@ -98,9 +98,7 @@ Namespace crypt
         ''' <returns>Numers of rows deleted</returns>
         Public Shared Function deleteUnusedFiles() As Integer
             Dim tFilesTableAdapter As New LibraryDataSetTableAdapters.T_FilesTableAdapter
-            Dim cont As Integer = 0
-            cont = tFilesTableAdapter.DeleteNotUsedFiles()
-            Return cont
+            Return tFilesTableAdapter.DeleteNotUsedFiles()
         End Function
 
 #Region "IDisposable Support"

@@ -10,7 +10,7 @@ Public Class OCGlobal
     ''' </summary>
     Public Shared WithEvents FileObjCollection As New FileObjCollection
 
-    Public Shared libraryRecentFilesID As LibraryDataSet.T_LibraryRow
+    Public Shared libraryRecentFilesRow As LibraryDataSet.T_LibraryRow
 
     Public Shared WithEvents ocExplorer As UCExplorer
 

@@ -35,8 +35,8 @@ Public Class UCLibraryTabpage
     Public Shared Function IsUCLibraryTabpage(ByVal sender As Object) As UCCryptExplorer
         ' This is an exact type match, so subclasses of UCLibraryTabpage return Nothing.
         If sender IsNot Nothing AndAlso sender.GetType Is GetType(UCLibraryTabpage) Then
-            Dim method As UCLibraryTabpage = sender
-            Return method.ucLib
+            Dim libraryTab As UCLibraryTabpage = sender
+            Return libraryTab.ucLib
 
         End If
 
@@ -48,7 +48,7 @@ Public Class UCLibraryTabpage
 
             ' The recent-files pseudo-library is never saved. A failed save is shown, and the tab
             ' stays open with its changes.
-            If ucLib.LibraryLoaded.libraryID <> OCGlobal.libraryRecentFilesID.id Then
+            If ucLib.LibraryLoaded.libraryID <> OCGlobal.libraryRecentFilesRow.id Then
 
                 Me.ucLib.LibrarySaveWithCheck("")
             End If

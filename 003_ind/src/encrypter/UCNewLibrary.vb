@@ -17,7 +17,7 @@ Public Class UcNewLibrary
 
 
             ' The name is stored trimmed, and both dates get the same timestamp.
-            Dim num As Integer = bookAdapter.Insert(txtLibName.Text.Trim, 0, DateTime.Now, DateTime.Now)
+            bookAdapter.Insert(txtLibName.Text.Trim, 0, DateTime.Now, DateTime.Now)
             Me.ParentForm.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex2 As SqlServerCe.SqlCeException
