@@ -96,22 +96,21 @@ Public Class UCEntryAdd
         Dim li As New List(Of CboGroupClass)
         ' The IDs are the group enum values that are cast back when saving, so display order and
         ' ID do not have to match.
-        li.Add(New CboGroupClass(0, lang.UCpwdListView.listViewGroup_Generic))
-        Dim websiteGroup As CboGroupClass = New CboGroupClass(1, lang.UCpwdListView.listViewGroup_Website)
+        li.Add(New CboGroupClass(pwdGroupsEnum.generic, lang.UCpwdListView.listViewGroup_Generic))
+        Dim websiteGroup As CboGroupClass = New CboGroupClass(pwdGroupsEnum.Websites, lang.UCpwdListView.listViewGroup_Website)
         li.Add(websiteGroup)
-        li.Add(New CboGroupClass(2, lang.UCpwdListView.listViewGroup_email))
-        li.Add(New CboGroupClass(5, lang.UCpwdListView.listViewGroup_Computer))
-        li.Add(New CboGroupClass(4, lang.UCpwdListView.listViewGroup_Bank))
-        li.Add(New CboGroupClass(3, lang.UCpwdListView.listViewGroup_CreditCard))
-        li.Add(New CboGroupClass(6, lang.UCpwdListView.listViewGroup_Other))
+        li.Add(New CboGroupClass(pwdGroupsEnum.Email, lang.UCpwdListView.listViewGroup_email))
+        li.Add(New CboGroupClass(pwdGroupsEnum.computer, lang.UCpwdListView.listViewGroup_Computer))
+        li.Add(New CboGroupClass(pwdGroupsEnum.bank, lang.UCpwdListView.listViewGroup_Bank))
+        li.Add(New CboGroupClass(pwdGroupsEnum.creditcard, lang.UCpwdListView.listViewGroup_CreditCard))
+        li.Add(New CboGroupClass(pwdGroupsEnum.other, lang.UCpwdListView.listViewGroup_Other))
         cboGroup.DataSource = li
         cboGroup.ValueMember = "id"
         cboGroup.DisplayMember = "name"
         cboGroup.SelectedItem = websiteGroup
     End Sub
     Private Function getSelectedGroup() As CboGroupClass
-        Dim selGroup As CboGroupClass = CType(cboGroup.SelectedItem, CboGroupClass)
-        Return selGroup
+        Return CType(cboGroup.SelectedItem, CboGroupClass)
     End Function
     ''' <summary>
     ''' The parameter is ByRef so the caller receives the control created here when it passes
@@ -153,10 +152,8 @@ Public Class UCEntryAdd
         rhNotes.Text = "notes" & testX
     End Sub
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
-        Dim isOk As Boolean = True
         Try
             If txtEntryName.TextBoxText = "" Then
-                isOk = False
                 mError(formAddEntryText)
                 txtEntryName.Focus()
                 Exit Sub
@@ -185,15 +182,14 @@ Public Class UCEntryAdd
             ' group is found by index from the group value.
             If editMode = editModeEnum.editMode Then
                 ''simulando movimiento
-                entryObj.Group = entryObj.ListView.Groups(CByte(entryObj.groupPwd))
+                entryObj.Group = entryObj.ListView.Groups(entryObj.groupPwd)
             End If
-            entryObj.ImageIndex = CByte(entryObj.groupPwd)
+            entryObj.ImageIndex = entryObj.groupPwd
             ' Setting the host form's result closes it. This is reached only if no step above
             ' threw, so on an error the dialog stays open.
             Me.ParentForm.DialogResult = DialogResult.OK
         Catch ex As Exception
             mError(ex)
-            isOk = False
         Finally
         End Try
     End Sub
@@ -246,8 +242,7 @@ Public Class UCEntryAdd
     End Sub
 
     Private Sub cboGroup_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cboGroup.SelectionChangeCommitted
-        Dim groupVal As ind.pwd.pwdManagerGlobal.pwdGroupsEnum = CType(getSelectedGroup().ID, pwdGroupsEnum)
-        setUrlBoxLabel(groupVal)
+        setUrlBoxLabel(CType(getSelectedGroup().ID, pwdGroupsEnum))
 
     End Sub
 
@@ -374,7 +369,7 @@ Public Class UCEntryAdd
     End Sub
 
 
-    Private Sub RichTextBox2_LinkClicked(sender As Object, e As System.Windows.Forms.LinkClickedEventArgs) Handles rhSequence.LinkClicked
+    Private Sub rhSequence_LinkClicked(sender As Object, e As System.Windows.Forms.LinkClickedEventArgs) Handles rhSequence.LinkClicked
         Try
 
 

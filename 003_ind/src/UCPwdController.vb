@@ -106,11 +106,11 @@ Partial Public Class UCPwdController
         Return False
     End Function
 
-    Private Sub txtPassDecrypt_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPassDecrypt.KeyDown
+    Private Sub txtPassDecrypt_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPassDecrypt.KeyDown
         Try
-            ' KeyValue 13 is Enter. It submits when only one field is shown and moves to the
-            ' confirm field when both are shown.
-            If e.KeyValue = 13 Then
+            ' Enter submits when only one field is shown and moves to the confirm field when both
+            ' are shown.
+            If e.KeyValue = Keys.Enter Then
                 If Not txtPwdConfirm.Visible Then
                     bContinue()
                     e.Handled = True
@@ -129,9 +129,9 @@ Partial Public Class UCPwdController
         End Try
     End Sub
 
-    Private Sub txtPwdConfirm_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPwdConfirm.KeyDown
+    Private Sub txtPwdConfirm_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPwdConfirm.KeyDown
         Try
-            If e.KeyValue = 13 Then
+            If e.KeyValue = Keys.Enter Then
                 bContinue()
             End If
         Catch ex As Exception
@@ -247,13 +247,11 @@ Partial Public Class UCPwdController
         ElseIf pwdAction = pwdActionEnum.changepwd Then
             ' A successful old-password check moves to setNewPassword, so the next Continue runs
             ' the confirm path.
-            Dim bValid As Boolean = ValidatePassword()
-            If bValid Then
+            If ValidatePassword() Then
                 pwdAction = pwdActionEnum.setNewPassword
             End If
         ElseIf pwdAction = pwdActionEnum.setNewPassword Then
-            Dim bConfirmed As Boolean = ValidatePasswordConfirm()
-            If bConfirmed Then
+            If ValidatePasswordConfirm() Then
                 btnContinue.DialogResult = DialogResult.OK
                 ' Setting the parent form's DialogResult closes the modal dialog opened by
                 ' changePassword.

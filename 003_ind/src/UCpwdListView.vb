@@ -128,15 +128,13 @@ Public Class UCpwdListView
     Friend Sub saveRepository()
         Dim tbl As DataTable = configureDataRepository()
 
-        Dim selItems As Integer = lstViewEnt.SelectedItems.Count()
         Dim vlst As ListView.ListViewItemCollection = lstViewEnt.Items
 
         Dim CryptObj As crypt.Crypto = New crypt.Crypto(AppPassword)
 
         ' Each item is converted to pwd.ListViewItemEx, so only that type may be put into
         ' lstViewEnt.
-        For Each panel As pwd.ListViewItemEx In vlst
-            Dim lviHier As pwd.ListViewItemEx = panel
+        For Each lviHier As pwd.ListViewItemEx In vlst
             Dim rw As DataRow = tbl.NewRow()
             rw.Item("Entry") = CryptObj.enCryptData(lviHier.entryName)
             rw.Item("username") = CryptObj.enCryptData(lviHier.UserName)
@@ -186,7 +184,7 @@ Public Class UCpwdListView
         End If
     End Sub
 
-    Private Sub ExpList_KeyUp(sender As Object, e As KeyEventArgs) Handles lstViewEnt.KeyUp
+    Private Sub lstViewEnt_KeyUp(sender As Object, e As KeyEventArgs) Handles lstViewEnt.KeyUp
         If e.KeyCode = Keys.Delete Then
             removeEntry()
         ElseIf e.KeyCode = Keys.Enter Then
@@ -335,7 +333,7 @@ Public Class UCpwdListView
     ''' The menu is attached only while something is selected, so a right-click with no selection
     ''' shows nothing. Both branches open it at the mouse position.
     ''' </summary>
-    Private Sub lvTreeExp_MouseUp(sender As Object, e As MouseEventArgs) Handles lstViewEnt.MouseUp
+    Private Sub lstViewEnt_MouseUp(sender As Object, e As MouseEventArgs) Handles lstViewEnt.MouseUp
         Dim LviExp As ListView = DirectCast(sender, ListView)
         If (e.Button = Windows.Forms.MouseButtons.Right) Then
 
@@ -546,7 +544,7 @@ Public Class UCpwdListView
     End Sub
 
 
-    Private Sub btnCopyWebSiteMni_Click(sender As Object, e As EventArgs) Handles btnCopyURL.Click, btnCopyUrlMni.Click
+    Private Sub btnCopyURL_Click(sender As Object, e As EventArgs) Handles btnCopyURL.Click, btnCopyUrlMni.Click
         Try
             If lstViewEnt.SelectedItems.Count = 0 Then Exit Sub
             Dim lviHier As pwd.ListViewItemEx = lstViewEnt.SelectedItems.Item(0)
