@@ -182,7 +182,6 @@ Partial Public Class GalnolorButton
         End If
 
 
-        'Draw Close Button Icon
         drawIcon(e.Graphics)
         Me.DrawTitleText(e.Graphics, m_Title)
         Me.DrawSubTitleText(e.Graphics, m_TitleSub)
@@ -255,8 +254,6 @@ Partial Public Class GalnolorButton
         If Not Me.CloseButtonVisible Then
             Exit Sub
         End If
-        Static ControlButton_CloseActionStarted As Boolean = False
-
         If (Me.m_Hover) Then
             Dim PositionClose As PointF = Me.CloseIconGetPosition()
 

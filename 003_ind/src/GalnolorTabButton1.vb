@@ -323,10 +323,10 @@ Partial Public Class GalnolorTabButton1
         Dim rect As PointF = getCloseIconPosition()
         ' Repaints only the close-icon area, so hover changes on the icon do not redraw the whole
         ' tab.
-        Dim tmp As New Region(New System.Drawing.RectangleF(rect.X, rect.Y, m_CloseButtonSize.Width, m_CloseButtonSize.Height))
-        Invalidate(tmp)
-        tmp.Dispose()
-        tmp = Nothing
+        Dim invalidateRegion As New Region(New System.Drawing.RectangleF(rect.X, rect.Y, m_CloseButtonSize.Width, m_CloseButtonSize.Height))
+        Invalidate(invalidateRegion)
+        invalidateRegion.Dispose()
+        invalidateRegion = Nothing
 
     End Sub
 

@@ -108,11 +108,11 @@ Public Class PasswordStrength
 
         Dim contains_summary, _
             num_upper_case,
-            num_lower_case, num_digit_case, num_num_symbol_case, num_consec_upper, num_consec_lower, num_consec_digit As Integer
+            num_lower_case, num_digit_case, num_symbol_case, num_consec_upper, num_consec_lower, num_consec_digit As Integer
         num_upper_case = 0
         num_lower_case = 0
         num_digit_case = 0
-        num_num_symbol_case = 0
+        num_symbol_case = 0
         ' Starts at 1 and gains one for each letter already seen, ignoring case. The penalty below
         ' uses it as n*(n-1), so two repeats cost 3*2 = 6.
         contains_summary = 1
@@ -128,9 +128,9 @@ Public Class PasswordStrength
         ' Holds the class of the previous character: 1 upper, 2 lower, 3 digit, 0 symbol or
         ' punctuation. Other characters, such as spaces, leave it unchanged, so a run continues
         ' across them.
-        Dim distance_first_letter As Integer
+        Dim previous_char_class As Integer
         char_distance = 1
-        distance_first_letter = 0
+        previous_char_class = 0
         Dim mainAlpha = "abcdefghijklmnopqrstuvwxyz"
         Dim mainnumeric = "01234567890"
         Dim sAlpha = 0
@@ -141,33 +141,33 @@ Public Class PasswordStrength
             If (Char.IsDigit(c)) Then
                 num_digit_case += 1
 
-                If (distance_first_letter = 3) Then
+                If (previous_char_class = 3) Then
                     num_consec_digit += 1
                 End If
 
-                distance_first_letter = 3
+                previous_char_class = 3
             End If
 
             If (Char.IsUpper(c)) Then
                 num_upper_case += 1
-                If (distance_first_letter = 1) Then
+                If (previous_char_class = 1) Then
                     num_consec_upper += 1
                 End If
 
-                distance_first_letter = 1
+                previous_char_class = 1
             End If
 
             If (Char.IsLower(c)) Then
                 num_lower_case += 1
-                If (distance_first_letter = 2) Then
+                If (previous_char_class = 2) Then
                     num_consec_lower += 1
                 End If
-                distance_first_letter = 2
+                previous_char_class = 2
             End If
 
             If (Char.IsSymbol(c) OrElse Char.IsPunctuation(c)) Then
-                num_num_symbol_case += 1
-                distance_first_letter = 0
+                num_symbol_case += 1
+                previous_char_class = 0
 
             End If
 
@@ -241,7 +241,7 @@ Public Class PasswordStrength
 
         intScore += num_digit_case * 4
         '' composition
-        intScore += num_num_symbol_case * 6
+        intScore += num_symbol_case * 6
 
         intScore += numeric_alpha * 2
 
@@ -263,7 +263,7 @@ Public Class PasswordStrength
             num_condition += 1
         End If
 
-        If (num_num_symbol_case > 0) Then
+        If (num_symbol_case > 0) Then
             num_condition += 1
         End If
 
@@ -273,7 +273,7 @@ Public Class PasswordStrength
         End If
 
         '' minus n characters, letters
-        If (num_digit_case = 0 AndAlso num_num_symbol_case = 0) Then
+        If (num_digit_case = 0 AndAlso num_symbol_case = 0) Then
             ' Input with no digit, symbol or punctuation loses one point per character.
             intScore -= pwd.Length
         End If

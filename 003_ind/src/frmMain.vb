@@ -107,9 +107,8 @@ Partial Public Class frmMain
             ucMessageCtrol = New UCMessage
             ucMessageCtrol.Visible = False
             ucMessageCtrol.Parent = Me
-            ' The control is parented to the form but placed from pnlMain's size; with pnlMain 978
-            ' wide, a 250-wide control gets Left 728. The anchor keeps it in the bottom-right
-            ' corner on resize.
+            ' The control is parented to the form but placed from pnlMain's size. The anchor keeps
+            ' it in the bottom-right corner on resize.
             ucMessageCtrol.Left = Me.pnlMain.Width - ucMessageCtrol.Width
             ucMessageCtrol.Top = Me.pnlMain.Height - ucMessageCtrol.Height
             ucMessageCtrol.Anchor = AnchorStyles.Right Or AnchorStyles.Bottom
@@ -396,7 +395,7 @@ Partial Public Class frmMain
         myOptions.Dispose()
     End Sub
 
-    Private Sub tsbAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniAbout.Click
+    Private Sub mniAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniAbout.Click
         Dim myAbout As New AboutBox1
         myAbout.ShowDialog()
     End Sub

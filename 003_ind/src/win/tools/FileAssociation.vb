@@ -141,7 +141,7 @@ lpszShortPath As StringBuilder, ByVal cchBuffer As UInteger) As UInteger
         ' returns whatever text the buffer holds.
         Dim shortNameBuffer As New StringBuilder(1000)
         Dim bufferSize As UInteger = CType(shortNameBuffer.Capacity, UInteger)
-        Dim result As UInteger = GetShortPathName(longName, shortNameBuffer, bufferSize)
+        GetShortPathName(longName, shortNameBuffer, bufferSize)
         Return shortNameBuffer.ToString()
     End Function
 
